@@ -1,7 +1,7 @@
 Imports System.Web.Services
 Imports System.Web.Script.Services
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Data.SqlClient

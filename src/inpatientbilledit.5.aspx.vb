@@ -3,8 +3,8 @@ Imports System.Web.UI.HtmlControls
 Imports System.Web.Services
 Imports System.Web.Script.Services
 Imports System.Web
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 Imports System.Reflection
 
 Partial Class IP_InpatientBillEdit
