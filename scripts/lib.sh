@@ -69,8 +69,8 @@ http {
     }
 }
 CONF
-    (cd "$ROOT/web" && nohup fastcgi-mono-server4 /applications=/:"$ROOT/web" /socket=tcp:127.0.0.1:$FCGI_PORT \
-        >"$RUN/fastcgi.log" 2>&1 & echo $! >"$RUN/fastcgi.pid")
+    nohup fastcgi-mono-server4 /applications=/:"$ROOT/web" /socket=tcp:127.0.0.1:$FCGI_PORT >"$RUN/fastcgi.log" 2>&1 &
+    echo $! >"$RUN/fastcgi.pid"
     nginx -c "$RUN/nginx.conf" -p "$RUN"
     for _ in $(seq 60); do
         curl -s -o /dev/null "http://127.0.0.1:$HTTP_PORT/SignIn.ashx" && return 0
@@ -81,8 +81,7 @@ CONF
 }
 
 host_stop() {
-    [ -f "$RUN/nginx.pid" ] && nginx -c "$RUN/nginx.conf" -p "$RUN" -s stop 2>/dev/null
-    [ -f "$RUN/fastcgi.pid" ] && kill "$(cat "$RUN/fastcgi.pid")" 2>/dev/null
+    if [ -f "$RUN/nginx.pid" ]; then nginx -c "$RUN/nginx.conf" -p "$RUN" -s stop 2>/dev/null || true; fi
+    if [ -f "$RUN/fastcgi.pid" ]; then kill "$(cat "$RUN/fastcgi.pid")" 2>/dev/null || true; fi
     rm -f "$RUN/fastcgi.pid"
-    return 0
 }
