@@ -9,6 +9,7 @@ dotnet build "$ROOT/tests/Tests.vbproj" -nologo -v q
 trap 'host_stop; db_stop' EXIT
 db_start fresh
 host_start
+export APP_URL="http://127.0.0.1:$HTTP_PORT"
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 set +e
 mono "$runner" "$ROOT/tests/bin/Tests.dll" -noshadow -parallel none "$@" | tee "$RUN/tests.log"
