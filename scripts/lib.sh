@@ -10,6 +10,7 @@ export MONO_IOMAP=all
 mkdir -p "$RUN"
 
 build() {
+    if [ -f "$ROOT/web/package.json" ]; then (cd "$ROOT/web" && npm install --no-audit --no-fund --silent); fi
     dotnet build "$ROOT/src/App.vbproj" -nologo -v q && dotnet build "$ROOT/stubs/Stubs.vbproj" -nologo -v q
 }
 
