@@ -52,7 +52,7 @@ Partial Class IP_InpatientBillEdit
                 rptLabBills.DataSource = LabDt
                 rptLabBills.DataBind()
                 Dim BMNconcession = LabDt.Compute("sum(BMN_GROAMT)", "")
-                Dim Controls = rptLabBills.Controls(0).Controls(0)
+                Dim Controls = rptLabBills.Controls(rptLabBills.Controls.Count - 1).Controls(0)
                 DirectCast(Controls.FindControl("FootGrAmt"), Label).Text = LabDt.Compute("sum(BMN_GROAMT)", "")
                 DirectCast(Controls.FindControl("FootrDiscount"), Label).Text = LabDt.Compute("sum(BMN_DISAMT)", "")
                 DirectCast(Controls.FindControl("FootrRefund"), Label).Text = LabDt.Compute("sum(BMN_REFUND)", "")
@@ -64,6 +64,7 @@ Partial Class IP_InpatientBillEdit
                 dt = _billEditBll.GetBillEditLabDetlData(LabDtSlno)
                 rptLabBillBottom.DataSource = dt
                 rptLabBillBottom.DataBind()
+                btnLabSave.Visible = True
                 _genFun.RunScript(Me, "$('#labdialog').dialog('open');", False)
             Else
                 _genFun.RunScript(Me, "ShowError('Warning','No bills found');", False)
@@ -80,6 +81,7 @@ Partial Class IP_InpatientBillEdit
             dtbillDl = _billEditBll.GetBillEditLabDetlData(hdBmcSlNo.Value)
             rptLabBillBottom.DataSource = dtbillDl
             rptLabBillBottom.DataBind()
+            btnLabSave.Visible = True
             _genFun.RunScript(Me, "setPageNation1();", False)
             _genFun.RunScript(Me, "adjheight();", False)
         Catch ex As Exception
@@ -110,6 +112,8 @@ Partial Class IP_InpatientBillEdit
             dtBillDetl.Columns.Add("RPN_COPAYMENTPER")
             dtBillDetl.Columns.Add("RPN_COPAYMENT")
             dtBillDetl.Columns.Add("rpc_scheme")
+            dtBillDetl.Columns.Add("ou_code")
+            dtBillDetl.Columns.Add("cn_code")
             dtBillDetl.Columns("bmn_disamt").DataType = GetType(Double)
             dtBillDetl.Columns("BMN_NETAMT").DataType = GetType(Double)
             dtBillDetl.Columns("RPN_COPAYMENT").DataType = GetType(Double)
@@ -256,11 +260,11 @@ Partial Class IP_InpatientBillEdit
             Dim CoPayScheme As String : CoPayScheme = ""
             FootCopayAmount = 0.0 : Fqty = 0.0 : frate = 0.0 : FDisAmnt = 0.0 : FCoper = 0.0 : CoPayAmnt = 0.0 : CoPayValue = 0.0
             With rptLabBillBottom.Controls(rptLabBillBottom.Controls.Count - 1).Controls.Item(0)
-                Fqty = DirectCast(.FindControl("lblFooterQty"), Label).Text
-                frate = DirectCast(.FindControl("lblFooterRate"), Label).Text
+                Fqty = DirectCast(.FindControl("txtFooterQty"), TextBox).Text
+                frate = DirectCast(.FindControl("txtFooterRate"), TextBox).Text
                 FDisAmnt = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
-                CoPayAmnt = DirectCast(.FindControl("lblFooterDisAmnt"), Label).Text
-                FCoper = DirectCast(.FindControl("lblFooterCoPercent"), Label).Text
+                CoPayAmnt = DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text
+                FCoper = DirectCast(.FindControl("txtFooterCoPercent"), TextBox).Text
 
                 CoPayAmnt = frate * Fqty * FDisAmnt / 100
                 FootCopayAmount = frate * Fqty - CoPayAmnt
@@ -272,9 +276,10 @@ Partial Class IP_InpatientBillEdit
                     ElseIf CoPayScheme = "G" Then
                         CoPayValue = groamt * FCoper / 100
                     End If
+                    DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text = CoPayValue
                 End If
-                DirectCast(.FindControl("lblFooterDisAmnt"), Label).Text = CoPayAmnt
-                DirectCast(.FindControl("lblFooterAmount"), Label).Text = FootCopayAmount
+                DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text = CoPayAmnt
+                DirectCast(.FindControl("txtFooterAmount"), TextBox).Text = FootCopayAmount
             End With
             _genFun.RunScript(Me, "adjheight();", False)
         Catch ex As Exception

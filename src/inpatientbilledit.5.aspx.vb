@@ -46,6 +46,7 @@ Partial Class IP_InpatientBillEdit
                 For k As Integer = 0 To rptLabBillBottom.Items.Count - 1
                     Dim billEditSaveDtoBottom As New BillEditDto
                     billEditSaveDtoBottom.MH_CODE = Session("HoCode")
+                    billEditSaveDtoBottom.BMC_SLNO = DirectCast(rptLabBillBottom.Items(k).FindControl("hidBmcSlNo"), HtmlInputHidden).Value
                     billEditSaveDtoBottom.BMN_NETAMT = DirectCast(rptLabBillBottom.Items(k).FindControl("hidNetAmnt"), HtmlInputHidden).Value
                     billEditSaveDtoBottom.BMN_DISPER = DirectCast(rptLabBillBottom.Items(k).FindControl("hidBmnDisper"), HtmlInputHidden).Value
                     billEditSaveDtoBottom.BMN_DISAMT = DirectCast(rptLabBillBottom.Items(k).FindControl("hidDisAmnt"), HtmlInputHidden).Value
