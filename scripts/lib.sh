@@ -74,7 +74,7 @@ CONF
     echo $! >"$RUN/fastcgi.pid"
     nginx -c "$RUN/nginx.conf" -p "$RUN"
     for _ in $(seq 60); do
-        curl -s -o /dev/null "http://127.0.0.1:$HTTP_PORT/SignIn.ashx" && return 0
+        curl -sf -o /dev/null "http://127.0.0.1:$HTTP_PORT/SignIn.ashx" && return 0
         sleep 1
     done
     echo "the host did not answer; see $RUN/fastcgi.log" >&2
