@@ -382,7 +382,7 @@ Partial Public Class IP_InpatientBillEdit
     ''' </summary>
     Protected Sub ButRoomLoad_ServerClick(sender As Object, e As EventArgs) Handles ButRoomLoad.ServerClick
         Try
-            Dim roomVal As String
+            Dim roomVal As String = "0"
             If rptPtRoomSearch.Items.Count > 0 Then
                 For i = 0 To rptPtRoomSearch.Items.Count - 1
                     ' Val turns blank or non-numeric text into 0, so an empty day cell compares as
