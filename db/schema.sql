@@ -148,7 +148,7 @@ CREATE TABLE ipc_admission (
     mh_code varchar(10) NOT NULL REFERENCES mhc_hospital,
     ipd_date timestamp NOT NULL,
     ipd_disc timestamp,
-    ipc_staus char(1) NOT NULL DEFAULT 'N',   -- N: open, may be billed
+    ipc_staus char(1) NOT NULL DEFAULT 'N',   -- N: open, may be billed; D: discharged
     ipc_taxreq char(1),
     ipc_admittypcode varchar(10), admittype varchar(50), admittypecode varchar(10),
     bd_code varchar(10) REFERENCES bd_bed,
@@ -234,7 +234,6 @@ CREATE TABLE bm_bill (
     bmn_groamt numeric(12,2) NOT NULL DEFAULT 0, bmn_disamt numeric(12,2) NOT NULL DEFAULT 0,
     bmn_netamt numeric(12,2) NOT NULL DEFAULT 0,
     bmn_credit numeric(12,2) NOT NULL DEFAULT 0, bmn_collected numeric(12,2) NOT NULL DEFAULT 0,
-    bmn_mretamtip numeric(12,2) NOT NULL DEFAULT 0,
     bmn_taxch numeric(12,2) NOT NULL DEFAULT 0, bmn_taxcr numeric(12,2) NOT NULL DEFAULT 0,
     rpn_totcopayment numeric(12,2) NOT NULL DEFAULT 0, rpn_ptpayable numeric(12,2) NOT NULL DEFAULT 0,
     noninstax numeric(12,2) NOT NULL DEFAULT 0, noninscess numeric(12,2) NOT NULL DEFAULT 0,

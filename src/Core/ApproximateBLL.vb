@@ -3,8 +3,10 @@ Namespace Cylaza.Mediware.CAS.Core
     ''' <summary>Room-rent rules shared with the IP estimate.</summary>
     Public Class ApproximateBLL
 
+        ''' <summary>The hospital's room-rent day rules: next-day rent, half-day rent, its minimum hours, grace hours.</summary>
         Public Function GetIPParamDetails(hoCode As String) As DataTable
-            Throw New NotImplementedException()
+            Return DbAccess.Table("SELECT ipc_nextdayrent_inapprox, ipc_halfdayroomrent, ipn_minhrforhalfdayrent, ipn_minhrforfulldayrent, ipn_gracehour " &
+                "FROM ipc_param WHERE mh_code = @p0", hoCode)
         End Function
 
         Public Function GetRommRentBaseHour() As String

@@ -22,8 +22,9 @@ Namespace Cylaza.Mediware.CAS.Core
     ''' <summary>Hospital-wide settings.</summary>
     Public Class SettingsBLL
 
+        ''' <summary>The settings of the (first) hospital: where its web images are.</summary>
         Public Function GetHospitalSettings() As HospitalSettingsDto
-            Throw New NotImplementedException()
+            Return New HospitalSettingsDto With {.WebImagePath = Convert.ToString(DbAccess.Scalar("SELECT mhc_webimagepath FROM mhc_hospital ORDER BY mh_code LIMIT 1"))}
         End Function
 
     End Class

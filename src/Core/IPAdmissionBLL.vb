@@ -14,8 +14,9 @@ Namespace Cylaza.Mediware.CAS.Core
             Return DbAccess.Table("SELECT ipc_cashtype, ipc_credittype, ipc_complitype FROM ipc_param WHERE mh_code = @p0", hoCode)
         End Function
 
+        ''' <summary>The hospital's outlet, or "" when it has none.</summary>
         Public Function GetOuCode(hoCode As String) As String
-            Throw New NotImplementedException()
+            Return Convert.ToString(DbAccess.Scalar("SELECT ou_code FROM ou_outlet WHERE mh_code = @p0 ORDER BY ou_code LIMIT 1", hoCode))
         End Function
 
     End Class
