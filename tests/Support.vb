@@ -72,7 +72,9 @@ Public Class Browser
     End Function
 
     Public Function Post(path As String, fields As IEnumerable(Of KeyValuePair(Of String, String))) As Browser
-        Return Send(New HttpRequestMessage(HttpMethod.Post, BaseUrl & path) With {.Content = New FormUrlEncodedContent(fields)})
+        ' Encoded by hand: FormUrlEncodedContent refuses a field over 65519 characters, a large view state.
+        Dim body = String.Join("&", fields.Select(Function(f) WebUtility.UrlEncode(f.Key) & "=" & WebUtility.UrlEncode(f.Value)))
+        Return Send(New HttpRequestMessage(HttpMethod.Post, BaseUrl & path) With {.Content = New StringContent(body, Text.Encoding.UTF8, "application/x-www-form-urlencoded")})
     End Function
 
     ''' <summary>Signs in through the sign-in stand-in and opens the page.</summary>
