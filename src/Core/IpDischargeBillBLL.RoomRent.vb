@@ -101,8 +101,7 @@ Namespace Cylaza.Mediware.CAS.Core
         ''' it is insured under insSlno and the category exists. The page calls it for rooms ("ROM").
         ''' </summary>
         Public Function GetProcedureInsurance(ipNo As String, patientId As String, hoCode As String, scCode As String, insSlno As String, rcCode As String, moduleCode As String) As Boolean
-            Return CLng(DbAccess.Scalar("WITH a AS (UPDATE ipc_admission SET rc_code = @p5 WHERE ip_no = @p0 AND pt_no = @p1 AND mh_code = @p2 " &
-                "AND EXISTS (SELECT 1 FROM ins_insurance i WHERE i.ins_slno = @p4 AND i.ip_no = @p0) " &
+            Return CLng(DbAccess.Scalar("WITH a AS (UPDATE ipc_admission SET rc_code = @p5 WHERE ip_no = @p0 AND pt_no = @p1 AND mh_code = @p2 AND ins_slno = @p4 " &
                 "AND EXISTS (SELECT 1 FROM rc_room_category c WHERE c.rc_code = @p5) RETURNING ip_no), " &
                 "r AS (UPDATE rdn_room_rent_detail d SET rc_code = t.rc_code, rdn_amount = t.rdn_amount FROM a, rdn_room_tariff t " &
                 "WHERE d.ip_no = a.ip_no AND t.rt_code = d.rt_code AND t.rc_code = @p5 AND t.sc_code = @p3 AND t.pc_code = d.pc_code RETURNING 1) " &
