@@ -2,12 +2,12 @@
 Public Class RoomRentTests
 
     ''' <summary>
-    ''' Admits IP{n}: room A (single room, deluxe) from 1 March 10:00 to 4 March 14:00, 3 days of room
-    ''' rent 2000 less 10% and nursing 500; then room B (ward, general) to 6 March 17:00, released at
-    ''' discharge past the occupy hour plus the 2 grace hours, so 2 days and a grace day, at 1000.
-    ''' Signs in and opens the room-rent panel of the admission.
+    ''' Admits PT{n} as IP{n}: room A (single room, deluxe) from 1 March 10:00 to 4 March 14:00, 3 days
+    ''' of room rent 2000 less 10% and nursing 500; then room B (ward, general) to 6 March 17:00,
+    ''' released at discharge past the occupy hour plus the 2 grace hours, so 2 days and a grace day,
+    ''' at 1000. Rent is the patient's to pay; tax is required.
     ''' </summary>
-    Private Shared Function Admit(n As String) As Browser
+    Private Shared Sub Admit(n As String)
         Db.Execute("INSERT INTO pcc_category VALUES ('RMR', 'Room Rent'), ('NUR', 'Nursing') ON CONFLICT DO NOTHING;
             INSERT INTO rt_room_type VALUES ('SGL', 'Single Room', 'N'), ('WRD', 'Ward', 'N') ON CONFLICT DO NOTHING;
             INSERT INTO rc_room_category VALUES ('DLX', 'Deluxe'), ('GEN', 'General') ON CONFLICT DO NOTHING;
@@ -20,32 +20,55 @@ Public Class RoomRentTests
             INSERT INTO rdn_room_rent_detail (rm_slno, ip_no, rmc_mhcode, pc_code, rt_code, rc_code, rdn_amount, rdn_discountper, rpc_scheme, rmc_taxneeded, rmn_taxper, rmn_taxsplitper)
                 VALUES ('A' || @p0, 'IP' || @p0, 'MH1', 'RMR', 'SGL', 'DLX', 2000, 10, 'N', 'Y', 12, 50), ('A' || @p0, 'IP' || @p0, 'MH1', 'NUR', 'SGL', 'DLX', 500, 0, 'N', 'Y', 12, 50),
                 ('B' || @p0, 'IP' || @p0, 'MH1', 'RMR', 'WRD', 'GEN', 1000, 0, 'N', 'Y', 5, 50);", n)
-        Return New Browser().SignIn().PostBack("__EVENTTARGET", "ButRoomLoad", "hidipno", "IP" & n, "hidTaxreqd", "Y")
+    End Sub
+
+    ''' <summary>Loads the patient as the page's script does, with no room picked in the room-rent panel.</summary>
+    Private Shared Function Load(page As Browser, n As String) As Browser
+        Return page.PostBack("txtPatientID", "PT" & n, "txtptIDserver", "Button", "hfRtCode", "", "hfRmSlno", "", "hfOccupBy", "", "hfDays", "", "hfIndex", "")
     End Function
 
+    ''' <summary>Picks room A in the room-rent panel and opens its category detail.</summary>
+    Private Shared Function PickRoomA(page As Browser, n As String) As Browser
+        Return page.PostBack("__EVENTTARGET", "btnRentCorr", "hfRtCode", "SGL", "hfRmSlno", "A" & n, "hfOccupBy", "P", "hfDays", "3", "hfIndex", "0")
+    End Function
+
+    ''' <summary>A column of the room-rent lines A RMR, A NUR and B RMR as stored.</summary>
     Private Shared Function Stored(n As String, column As String) As String
         Return String.Join(" ", {"A RMR", "A NUR", "B RMR"}.Select(Function(k) Convert.ToString(Db.Scalar("SELECT " & column &
             " FROM rdn_room_rent_detail WHERE rm_slno = @p0 AND pc_code = @p1", k.Split(" "c)(0) & n, k.Split(" "c)(1)))))
     End Function
 
-    Private Const RoomA As String = "rptPtRoomSearch$ctl01$", RoomB As String = "rptPtRoomSearch$ctl02$", Footer As String = "rptPtRoomSearch_ctl03_"
+    ''' <summary>Gross, discount and net of the room-rent line of the bill.</summary>
+    Private Shared Function RentLine(page As Browser) As String()
+        Dim f = page.FormFields()
+        Dim row = f.First(Function(kv) kv.Key.EndsWith("$tblCATGcode") AndAlso kv.Value = "RMR").Key.Replace("tblCATGcode", "")
+        Return {"tblGRAMNT", "tblDISc", "tblNETAMT"}.Select(Function(c) f(row & c)).ToArray()
+    End Function
+
+    Private Const RoomA As String = "rptPtRoomSearch$ctl01$", RoomB As String = "rptPtRoomSearch$ctl02$"
 
     <Fact>
-    Public Sub OpensTheRoomPanelWithEachRoomsDaysRentDiscountAndAmountAndTheCategoryDetail()
-        Dim page = Admit("61")
+    Public Sub LoadingShowsEachRoomsRentInTheBillAndThePanelAndItsCategoryDetailOpen()
+        Admit("61")
+        Dim page = Load(New Browser().SignIn(), "61")
         Assert.Equal({"3", "2500.00", "600.00", "7500.00"}, {"lblDays", "lblRent", "txtDiscount", "txtTotalNet"}.Select(Function(c) page.Value(RoomA & c)))
         Assert.Equal({"3", "1000.00", "0.00", "3000.00"}, {"lblDays", "lblRent", "txtDiscount", "txtTotalNet"}.Select(Function(c) page.Value(RoomB & c)))
-        Assert.Matches(Footer & "lblnetItem""[^>]*>10500.00<", page.Html)
+        Assert.Matches("rptPtRoomSearch_ctl03_lblnetItem""[^>]*>10500.00<", page.Html)
+        Assert.Equal({"9000", "600", "8400"}, RentLine(page))
 
-        page.PostBack("__EVENTTARGET", "btnRentCorr", "hfRtCode", "SGL", "hfRmSlno", "A61", "hfOccupBy", "P", "hfDays", "3", "hfIndex", "0")
+        page.PostBack("__EVENTTARGET", "ButRoomLoad")
+        Assert.Equal("2500.00", page.Value(RoomA & "lblRent"))
+        PickRoomA(page, "61")
         Assert.Equal({"Nursing", "500.00", "1500.00", "Room Rent", "2000.00", "10.00", "600.00", "5400.00"},
             {"ctl01$txtCategory", "ctl01$txtRate", "ctl01$lblGross", "ctl02$txtCategory", "ctl02$txtRate", "ctl02$txtDiscountPerc", "ctl02$txtDiscount", "ctl02$lblNet"}.
             Select(Function(c) page.Value("rptRoomRentDetl$" & c)))
     End Sub
 
     <Fact>
-    Public Sub CorrectingARoomStoresItsRateDiscountAndInsuredFlagAndTheRoomRentFollows()
-        Dim page = Admit("62").PostBack("__EVENTTARGET", "btnRentCorr", "hfRtCode", "SGL", "hfRmSlno", "A62", "hfOccupBy", "P", "hfDays", "3", "hfIndex", "0", "hdnsccode", "SC1")
+    Public Sub CorrectingARoomStoresItsRateDiscountAndInsuredFlagAndTheBillFollows()
+        Admit("62")
+        Db.Execute("INSERT INTO sc_ip_scheme VALUES ('IP62', 'SC1', 'MH1')")
+        Dim page = PickRoomA(Load(New Browser().SignIn(), "62"), "62")
         Dim fields = page.FormFields()
         fields("rptRoomRentDetl$ctl02$hidRate") = "1800"
         fields("rptRoomRentDetl$ctl02$txtDiscountPerc") = "5"
@@ -57,12 +80,13 @@ Public Class RoomRentTests
         Assert.Equal("5.00 0.00 0.00", Stored("62", "rdn_discountper"))
         Assert.Equal("N Y N", Stored("62", "rpc_scheme"))
         Assert.Equal({"2300.00", "6630.00"}, {"lblRent", "txtTotalNet"}.Select(Function(c) page.Value(RoomA & c)))
-        Assert.Matches(Footer & "lblnetItem""[^>]*>9630.00<", page.Html)
+        Assert.Equal({"8400", "270", "8130"}, RentLine(Load(page, "62")))
     End Sub
 
     <Fact>
     Public Sub TaxSettingStoresTheTaxOfEachRoomAtItsRateOrItsSlabRate()
-        Dim page = Admit("63").PostBack("btnTaxSetting", "Button", "chkIncludeTax", "on")
+        Admit("63")
+        Dim page = Load(New Browser().SignIn(), "63").PostBack("btnTaxSetting", "Button", "chkIncludeTax", "on")
         ' Tax on the net: 3 x 2000 less 10% at 12%, 3 x 500 at 12%, 3 x 1000 at 5%, split in two halves.
         Assert.Equal("648.00 180.00 150.00", Stored("63", "tottax"))
         Assert.Equal("324.00 90.00 75.00", Stored("63", "taxsplit1"))
@@ -80,16 +104,18 @@ Public Class RoomRentTests
     End Sub
 
     <Fact>
-    Public Sub ChangingTheRoomCategoryOfAnInsuredAdmissionRatesItsRoomsAtTheNewCategory()
-        Dim page = Admit("64")
-        Db.Execute("INSERT INTO ins_insurance (ins_slno, ip_no, ip_coperbasedon) VALUES ('INS64', 'IP64', 'G');
-            INSERT INTO rdn_room_tariff VALUES ('SGL', 'GEN', '', 'RMR', 1500, 5), ('WRD', 'GEN', '', 'RMR', 900, 0)")
-        page.PostBack("__EVENTTARGET", "btnRoomcategoryChange", "txtPatientID", "PT64", "hdinsslno", "INS65", "hdnsccode", "", "hidRccodeChged", "GEN")
+    Public Sub ChangingTheRoomCategoryOfAnInsuredAdmissionReloadsTheBillAtTheNewCategorysRate()
+        Admit("64")
+        Db.Execute("INSERT INTO rdn_room_tariff VALUES ('SGL', 'GEN', '', 'RMR', 1500, 5), ('WRD', 'GEN', '', 'RMR', 900, 0)")
+        Dim page = Load(New Browser().SignIn(), "64").PostBack("__EVENTTARGET", "btnRoomcategoryChange", "hidRccodeChged", "GEN")
         Assert.Equal("DLX", Db.Scalar("SELECT rc_code FROM ipc_admission WHERE ip_no = 'IP64'"))
 
-        page.PostBack("__EVENTTARGET", "btnRoomcategoryChange", "txtPatientID", "PT64", "hdinsslno", "INS64", "hdnsccode", "", "hidRccodeChged", "GEN")
+        Db.Execute("INSERT INTO ins_insurance (ins_slno, ip_no, ip_coperbasedon) VALUES ('INS64', 'IP64', 'G'); UPDATE ipc_admission SET ins_slno = 'INS64' WHERE ip_no = 'IP64'")
+        Load(page, "64").PostBack("__EVENTTARGET", "btnRoomcategoryChange", "hidRccodeChged", "GEN")
         Assert.Equal("GEN", Db.Scalar("SELECT rc_code FROM ipc_admission WHERE ip_no = 'IP64'"))
         Assert.Equal("1500.00 500.00 900.00", Stored("64", "rdn_amount"))
+        Assert.Equal({"2000.00", "900.00"}, {RoomA, RoomB}.Select(Function(r) page.Value(r & "lblRent")))
+        Assert.Equal({"7200", "450", "6750"}, RentLine(page))
     End Sub
 
 End Class
