@@ -45,7 +45,8 @@ CREATE TABLE opc_param (
 -- Schemes
 CREATE TABLE sc_scheme (
     sc_code varchar(10) PRIMARY KEY,
-    scc_desc varchar(100) NOT NULL
+    scc_desc varchar(100) NOT NULL,
+    scn_copayper numeric(5,2) NOT NULL DEFAULT 0   -- share of a covered charge the patient pays, %
 );
 
 -- Credit customers
@@ -467,7 +468,7 @@ INSERT INTO pcc_category VALUES ('OPR', 'Operation Charges'), ('THR', 'Theatre C
 INSERT INTO ipc_param VALUES ('MH1', 'Y', 'Y', 'Y', 'Y', 'N', 'Y', 'Y', 'OPR', 'THR', 'VST', 'PHY');
 INSERT INTO cu_customer VALUES ('CU1', 'Staff Credit', 'MH1');
 INSERT INTO opc_param VALUES ('MH1', 'CU1');
-INSERT INTO sc_scheme VALUES ('SC1', 'General Scheme');
+INSERT INTO sc_scheme VALUES ('SC1', 'General Scheme', 0);
 INSERT INTO us_user VALUES ('ADMIN', 'Administrator', 'MH1');
 INSERT INTO cmenu_user_rights SELECT 'ADMIN', 'MH1', 'IP', 'S', r FROM unnest(ARRAY['ALLOW_DISCHARGEBILL_DELETE', 'ALLOW_CHANGE_INSURANCE',
     'ALLOW_CHANGE_SCHEME', 'ALLOW_CHANGE_ROOMCATEGORY', 'ALLOW_COVERED_ALLPROC', 'ALLOW_SELECT_ALL_ADVANCE']) r;

@@ -7,7 +7,7 @@ Public Class LoadBillTests
     ''' all his to pay; an insured one gets one service of 2000 of which 100 co-payment and 200 not
     ''' insured.
     ''' </summary>
-    Private Shared Sub Admit(ptNo As String, Optional insured As Boolean = False)
+    Friend Shared Sub Admit(ptNo As String, Optional insured As Boolean = False)
         Db.Execute("INSERT INTO pcc_category (pc_code, pcc_desc) VALUES ('LAB', 'Laboratory'), ('NUR', 'Nursing'), ('RMR', 'Room Rent') ON CONFLICT DO NOTHING;" &
             "INSERT INTO do_doctor (do_code, doc_name) VALUES ('D1', 'ravi kumar') ON CONFLICT DO NOTHING;" &
             "INSERT INTO rc_room_category (rc_code, rcc_desc) VALUES ('RC1', 'General Ward') ON CONFLICT DO NOTHING;" &
@@ -35,12 +35,12 @@ Public Class LoadBillTests
     End Sub
 
     ''' <summary>Signs in and enters the patient number as the page's script does.</summary>
-    Private Shared Function Load(ptNo As String) As Browser
+    Friend Shared Function Load(ptNo As String) As Browser
         Return New Browser().SignIn().PostBack("txtPatientID", ptNo, "txtptIDserver", "Button")
     End Function
 
     ''' <summary>Gross, discount, net, patient pay and credit of the category's line in the totals grid.</summary>
-    Private Shared Function Line(page As Browser, category As String) As String()
+    Friend Shared Function Line(page As Browser, category As String) As String()
         Dim f = page.FormFields()
         Dim row = f.First(Function(kv) kv.Key.EndsWith("$tblCATGcode") AndAlso kv.Value = category).Key.Replace("tblCATGcode", "")
         Return {"tblGRAMNT", "tblDISc", "tblNETAMT", "tblPTPAY", "tblCREAMNT"}.Select(Function(n) f(row & n)).ToArray()
