@@ -441,7 +441,8 @@ CREATE TABLE crn_credit_note (
 CREATE TABLE trc_trans_lock (
     trc_moduleslno varchar(20) NOT NULL,
     trc_machine varchar(50), trc_osuser varchar(50),
-    trc_eduscode varchar(10) REFERENCES us_user
+    trc_eduscode varchar(10) REFERENCES us_user,
+    trc_pending char(1)              -- Y: a transaction of another screen still pending on it
 );
 
 -- Accounts (FA) posting dates per posting kind: LBP lab bills, PBP pharmacy, IPP IP, OPP OP
