@@ -65,7 +65,7 @@ Partial Public Class IP_InpatientBillEdit
                 rptAdvance.DataSource = ipadvanceDT
                 rptAdvance.DataBind()
                 ' With no excluded serials, every advance is counted. Otherwise each serial found
-                ' in the comma list is left out of the total and its indicator is set to "2".
+                ' in the comma list is left out of the total and its box is unticked.
                 ' Matching is exact string equality on the split parts, so a part with a space
                 ' does not match.
                 For q = 0 To rptAdvance.Items.Count - 1
@@ -78,7 +78,7 @@ Partial Public Class IP_InpatientBillEdit
                                 totAdvance += Val(CType(rptAdvance.Items(q).FindControl("hidadvamnt"), HtmlInputHidden).Value)
                             End If
                         Else
-                            CType(rptAdvance.Items(q).FindControl("cmbInd"), HtmlSelect).Value = "2"
+                            CType(rptAdvance.Items(q).FindControl("chkAdvance"), HtmlInputCheckBox).Checked = False
                         End If
                     Else
                         totAdvance += Val(CType(rptAdvance.Items(q).FindControl("hidadvamnt"), HtmlInputHidden).Value)
@@ -246,6 +246,8 @@ Partial Public Class IP_InpatientBillEdit
                 dtgross.Columns.Add("pkgamnt")
                 dtgross.Columns.Add("Noninsured")
                 dtgross.Columns.Add("CopayAmt")
+                dtgross.Columns.Add("ptpayTax")
+                dtgross.Columns.Add("creditamtTax")
                 Dim drgross As DataRow
                 Dim sl As Integer = 1
                 Dim txtNonins As Double = 0
