@@ -300,6 +300,7 @@ Partial Public Class IP_InpatientBillEdit
                 rptcrdetails.DataSource = dtgross
                 rptcrdetails.DataBind()
                 txtnoninsured.Value = txtNonins
+                hidNoninsured.Value = txtNonins
                 txtcopaymnt.Value = txtcopay
                 txtvatcess.Value = taxch
                 txtptpayadv.Value = txtptadv
