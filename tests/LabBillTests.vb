@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Text.RegularExpressions
 
 ''' <summary>J11-J13: procedure (lab) bills of an admission, their lines, correction and refunds.</summary>
@@ -22,15 +21,18 @@ Public Class LabBillTests
             "INSERT INTO rf_refund (rfc_slno, rf_no, rfd_date, bmc_slno, rfn_groamt, rfn_netamt, rpn_rtptpayable, ou_code) VALUES (@p0, 'RF' || @p0, now(), @p0 || '-1', 100, 100, 100, @p0)", k)
     End Sub
 
-    ''' <summary>Signs in and opens the procedure-bills dialog of admission k, as the patient load leaves the page.</summary>
-    Private Shared Function OpenBills(k As String) As Browser
+    ''' <summary>Signs in and loads patient k, whose admission holds the bills Seed gives it.</summary>
+    Private Shared Function Load(k As String) As Browser
         Seed(k)
-        Return New Browser().SignIn().PostBack("hidipno", k, "txtPatientID", k, "__EVENTTARGET", "btLabBill",
-            "hdUpToDate", Date.Today.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture))
+        Return LoadBillTests.Load(k)
     End Function
 
     Private Shared Function Text(page As Browser, id As String) As String
         Return Regex.Match(page.Html, "id=""" & id & "(?:_\d+)?""[^>]*>([^<]*)<").Groups(1).Value
+    End Function
+
+    Private Shared Function Texts(page As Browser, id As String) As IEnumerable(Of String)
+        Return Regex.Matches(page.Html, id & "_\d+""[^>]*>([^<]*)<").Cast(Of Match).Select(Function(m) m.Groups(1).Value)
     End Function
 
     Private Shared Function Click(page As Browser, button As String, ParamArray changes() As String) As Browser
@@ -39,20 +41,21 @@ Public Class LabBillTests
 
     <Fact>
     Public Sub ListsTheBillsWithTotalsAndShowsTheLinesOfTheOneChosen()
-        Dim page = OpenBills("L7A")
+        Dim page = Load("L7A")
+        Assert.Equal({"L7A-1", "L7A-2"}, Texts(page, "lbBmNo"))
+        Assert.Equal({"1000.00", "100.00"}, {Text(page, "rptLabBills_ctl03_FootGrAmt"), Text(page, "rptLabBills_ctl03_FootrRefund")})
+        page.PostBack("__EVENTTARGET", "btLabBill")
         Assert.Contains("$('#labdialog').dialog('open');", page.Html)
-        Assert.Equal({"L7A-1", "L7A-2"}, Regex.Matches(page.Html, "lbBmNo_\d+""[^>]*>([^<]*)<").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
-        Assert.Equal("1000.00", Text(page, "rptLabBills_ctl03_FootGrAmt"))
-        Assert.Equal("100.00", Text(page, "rptLabBills_ctl03_FootrRefund"))
-        Assert.Equal({"CBC", "X-Ray"}, Regex.Matches(page.Html, "lbBotDesc_\d+""[^>]*>([^<]*)<").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
+        Assert.Equal("820.00", Text(page, "rptLabBills_ctl03_FootrPatientPay"))
+        Assert.Equal({"CBC", "X-Ray"}, Texts(page, "lbBotDesc"))
         Assert.Contains("id=""btnLabSave""", page.Html)
         page.PostBack("hdBmcSlNo", "L7A-1", "__EVENTTARGET", "btLabBillDetl")
-        Assert.Equal({"ECG"}, Regex.Matches(page.Html, "lbBotDesc_\d+""[^>]*>([^<]*)<").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
+        Assert.Equal({"ECG"}, Texts(page, "lbBotDesc"))
     End Sub
 
     <Fact>
     Public Sub CorrectsALineRecomputesTheBillAndSavesIt()
-        Dim page = Click(OpenBills("L7B"), "rptLabBillBottom$ctl01$imgEdit")
+        Dim page = Click(Load("L7B").PostBack("__EVENTTARGET", "btLabBill"), "rptLabBillBottom$ctl01$imgEdit")
         Assert.Equal("CBC", Text(page, "rptLabBillBottom_ctl03_lblFooterDesc"))
         page.PostBack("rptLabBillBottom$ctl03$txtFooterQty", "2", "rptLabBillBottom$ctl03$txtFooterDis", "10", "__EVENTTARGET", "btLabBottomRate")
         Assert.Equal({"40", "360", "36"}, {"DisAmnt", "Amount", "CoPaymnt"}.Select(Function(f) page.Value("rptLabBillBottom$ctl03$txtFooter" & f)))
@@ -70,7 +73,7 @@ Public Class LabBillTests
 
     <Fact>
     Public Sub ShowsTheRefundsOfABill()
-        Dim page = OpenBills("L7C").PostBack("hdBmcSlNo", "L7C-1", "__EVENTTARGET", "btnLabRefund")
+        Dim page = Load("L7C").PostBack("hdBmcSlNo", "L7C-1", "__EVENTTARGET", "btnLabRefund")
         Assert.Contains("RFL7C", page.Html)
         Assert.Matches("100.00\s*</td>", page.Html)
     End Sub
