@@ -45,7 +45,8 @@ CREATE TABLE opc_param (
 -- Schemes
 CREATE TABLE sc_scheme (
     sc_code varchar(10) PRIMARY KEY,
-    scc_desc varchar(100) NOT NULL
+    scc_desc varchar(100) NOT NULL,
+    scn_copayper numeric(5,2) NOT NULL DEFAULT 0   -- share of a covered charge the patient pays, %
 );
 
 -- Credit customers
@@ -148,7 +149,7 @@ CREATE TABLE ipc_admission (
     mh_code varchar(10) NOT NULL REFERENCES mhc_hospital,
     ipd_date timestamp NOT NULL,
     ipd_disc timestamp,
-    ipc_staus char(1) NOT NULL DEFAULT 'N',   -- N: open, may be billed
+    ipc_staus char(1) NOT NULL DEFAULT 'N',   -- N: open, may be billed; D: discharged
     ipc_taxreq char(1),
     ipc_admittypcode varchar(10), admittype varchar(50), admittypecode varchar(10),
     bd_code varchar(10) REFERENCES bd_bed,
@@ -234,7 +235,6 @@ CREATE TABLE bm_bill (
     bmn_groamt numeric(12,2) NOT NULL DEFAULT 0, bmn_disamt numeric(12,2) NOT NULL DEFAULT 0,
     bmn_netamt numeric(12,2) NOT NULL DEFAULT 0,
     bmn_credit numeric(12,2) NOT NULL DEFAULT 0, bmn_collected numeric(12,2) NOT NULL DEFAULT 0,
-    bmn_mretamtip numeric(12,2) NOT NULL DEFAULT 0,
     bmn_taxch numeric(12,2) NOT NULL DEFAULT 0, bmn_taxcr numeric(12,2) NOT NULL DEFAULT 0,
     rpn_totcopayment numeric(12,2) NOT NULL DEFAULT 0, rpn_ptpayable numeric(12,2) NOT NULL DEFAULT 0,
     noninstax numeric(12,2) NOT NULL DEFAULT 0, noninscess numeric(12,2) NOT NULL DEFAULT 0,
@@ -441,7 +441,8 @@ CREATE TABLE crn_credit_note (
 CREATE TABLE trc_trans_lock (
     trc_moduleslno varchar(20) NOT NULL,
     trc_machine varchar(50), trc_osuser varchar(50),
-    trc_eduscode varchar(10) REFERENCES us_user
+    trc_eduscode varchar(10) REFERENCES us_user,
+    trc_pending char(1)              -- Y: a transaction of another screen still pending on it
 );
 
 -- Accounts (FA) posting dates per posting kind: LBP lab bills, PBP pharmacy, IPP IP, OPP OP
@@ -468,7 +469,7 @@ INSERT INTO pcc_category VALUES ('OPR', 'Operation Charges'), ('THR', 'Theatre C
 INSERT INTO ipc_param VALUES ('MH1', 'Y', 'Y', 'Y', 'Y', 'N', 'Y', 'Y', 'OPR', 'THR', 'VST', 'PHY');
 INSERT INTO cu_customer VALUES ('CU1', 'Staff Credit', 'MH1');
 INSERT INTO opc_param VALUES ('MH1', 'CU1');
-INSERT INTO sc_scheme VALUES ('SC1', 'General Scheme');
+INSERT INTO sc_scheme VALUES ('SC1', 'General Scheme', 0);
 INSERT INTO us_user VALUES ('ADMIN', 'Administrator', 'MH1');
 INSERT INTO cmenu_user_rights SELECT 'ADMIN', 'MH1', 'IP', 'S', r FROM unnest(ARRAY['ALLOW_DISCHARGEBILL_DELETE', 'ALLOW_CHANGE_INSURANCE',
     'ALLOW_CHANGE_SCHEME', 'ALLOW_CHANGE_ROOMCATEGORY', 'ALLOW_COVERED_ALLPROC', 'ALLOW_SELECT_ALL_ADVANCE']) r;
