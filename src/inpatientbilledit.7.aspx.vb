@@ -207,7 +207,7 @@ Partial Public Class IP_InpatientBillEdit
             End If
             'button disable
             If hddmcslnoforprint.Value <> "" And hddmcslnoforprint.Value <> Nothing Then
-                If hiddelright.Value <> "N" Then
+                If hiddelright.Value = "N" Then
                     _genFun.RunScript(Me, " $('#btndelete :input[type=button]').prop('disabled', true);", True)
                 End If
             End If
