@@ -80,7 +80,9 @@ Public Class RoomRentTests
         Assert.Equal("5.00 0.00 0.00", Stored("62", "rdn_discountper"))
         Assert.Equal("N Y N", Stored("62", "rpc_scheme"))
         Assert.Equal({"2300.00", "6630.00"}, {"lblRent", "txtTotalNet"}.Select(Function(c) page.Value(RoomA & c)))
-        Assert.Equal({"8400", "270", "8130"}, RentLine(Load(page, "62")))
+        ' Apply reloads the bill with room A still picked: both rooms are billed.
+        Assert.Equal({"8400", "270", "8130"}, RentLine(page.PostBack("txtptIDserver", "Button")))
+        Assert.Equal({"2300.00", "1000.00"}, {RoomA, RoomB}.Select(Function(r) page.Value(r & "lblRent")))
     End Sub
 
     <Fact>

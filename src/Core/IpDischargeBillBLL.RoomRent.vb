@@ -10,14 +10,14 @@ Namespace Cylaza.Mediware.CAS.Core
 
         ''' <summary>
         ''' The rooms the admission occupied by the calculation date, in order: bed, room type, times
-        ''' (release NULL while occupied), occupant, release type. An empty rmSlno or rtCode means any.
+        ''' (release NULL while occupied), occupant, release type. Every room is listed, whichever
+        ''' room (rmSlno, rtCode) was picked in the room-rent panel: the bill bills them all.
         ''' </summary>
         Public Function GetPatientRommRentDetails(rmSlno As String, type As String, ipNo As String, hoCode As String, calDate As Date, rtCode As String) As DataTable
             Return DbAccess.Table("SELECT r.rm_slno, b.bdc_no, t.rtc_desc, to_char(r.rmd_occupdate, '" & RoomDateFormat & "') AS rmd_occupdate, " &
                 "to_char(r.rmd_relesedate, '" & RoomDateFormat & "') AS rmd_relesedate, r.patienttype, r.rmc_rtcode, r.rmc_occupby, r.bd_code, r.rmc_relesetype " &
                 "FROM rm_room_occupancy r JOIN bd_bed b ON b.bd_code = r.bd_code JOIN rt_room_type t ON t.rt_code = r.rmc_rtcode " &
-                "WHERE r.ip_no = @p0 AND r.rmc_mhcode = @p1 AND r.rmd_occupdate < @p2::date + 1 AND (@p3 = '' OR r.rm_slno = @p3) AND (@p4 = '' OR r.rmc_rtcode = @p4) " &
-                "ORDER BY r.rmd_occupdate", ipNo, hoCode, calDate, If(rmSlno, ""), If(rtCode, ""))
+                "WHERE r.ip_no = @p0 AND r.rmc_mhcode = @p1 AND r.rmd_occupdate < @p2::date + 1 ORDER BY r.rmd_occupdate", ipNo, hoCode, calDate)
         End Function
 
         ''' <summary>The discount percent of each charge category of a room stay.</summary>
