@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 ''' <summary>J3, J14, J15: a saved discharge bill opened for editing, cancelled, and the screen cleared.</summary>
 Public Class EditBillTests
 
@@ -12,9 +14,12 @@ Public Class EditBillTests
         Return id
     End Function
 
+    ''' <summary>Opens bill DM{id} as Open Bill does: the bill search answers its number, patient and cancelled state.</summary>
     Private Shared Function Open(id As String, Optional excludedAdvances As String = "") As Browser
-        Return New Browser().SignIn().PostBack("__EVENTTARGET", "srchloadbtnserver", "hddmcslnoforprint", "DM" & id, "hidsrchbmno", "B" & id,
-            "txtPatientID", "PT" & id, "hidAdvanceSlno", excludedAdvances)
+        Dim bill = New Browser().Get("/BillSearch.ashx?serial=DM" & id).Html
+        Dim found = Function(name As String) Regex.Match(bill, """" & name & """:""([^""]*)""").Groups(1).Value
+        Return New Browser().SignIn().PostBack("__EVENTTARGET", "srchloadbtnserver", "hddmcslnoforprint", "DM" & id, "hidsrchbmno", found("billNo"),
+            "txtPatientID", found("patientNo"), "hidsrchcncl", found("cancelled"), "hidAdvanceSlno", excludedAdvances)
     End Function
 
     <Fact>
@@ -29,8 +34,8 @@ Public Class EditBillTests
             "INSERT INTO rm_room_occupancy (rm_slno, ip_no, rmc_mhcode, bd_code, rmc_rtcode, rmd_occupdate, rmd_relesedate) VALUES (@p0, @p1, 'MH1', @p0, @p0, '2026-01-02 10:00', '2026-01-09 14:30'); " &
             "INSERT INTO drn_discharge_room_rent (dmc_slno, rm_slno, rt_code, rent, days, totalnet) VALUES (@p2, @p0, @p0, 1000, 7, 7000)", "R" & id, "IP" & id, "DM" & id)
         Dim page = Open(id, "AR" & id & "2")
-        Assert.Equal({"E", "IP" & id, "Pharmacy", "550.00", "Doctor Visit", "1380", "300", "1080", "R" & id, "02/01/2026 10:00:00 AM"},
-            {"hidmode", "hidipno", "rptcrdetails$ctl01$tblPRCD", "rptcrdetails$ctl01$tblGRAMNT", "rptcrdetails$ctl02$tblPRCD", "txtnetamount", "hidAdvance", "txtptpay",
+        Assert.Equal({"E", "B" & id, "PT" & id, "IP" & id, "Pharmacy", "550.00", "Doctor Visit", "1380", "300", "1080", "R" & id, "02/01/2026 10:00:00 AM"},
+            {"hidmode", "txtbillno", "txtPatientID", "hidipno", "rptcrdetails$ctl01$tblPRCD", "rptcrdetails$ctl01$tblGRAMNT", "rptcrdetails$ctl02$tblPRCD", "txtnetamount", "hidAdvance", "txtptpay",
              "rptPtRoomSearch$ctl01$hidrmslno", "rptPtRoomSearch$ctl01$hfOccupDate"}.Select(AddressOf page.Value))
         Assert.Matches("id=""rptAdvance_ctl01_chkAdvance_0"" type=""checkbox"" checked", page.Html)
         Assert.Matches("id=""rptAdvance_ctl02_chkAdvance_1"" type=""checkbox"" />", page.Html)
@@ -60,6 +65,8 @@ Public Class EditBillTests
         Dim page = Open(id).PostBack("__EVENTTARGET", "btDeleteBill", "hfreason", "Raised twice")
         Assert.Contains("Bill cancelled  successfully.", page.Html)
         Assert.Equal("C ADMIN Raised twice t", Db.Scalar("SELECT concat_ws(' ', dmc_cancel, dmc_cancel_uscode, dmc_cancel_reason, dmc_cancel_date IS NOT NULL) FROM dmc_discharge_bill WHERE dmc_slno = @p0", "DM" & id))
+        page = Open(id)
+        Assert.Matches("id=""lblcancel""[^>]*display:block", page.Html)
         page.PostBack("__EVENTTARGET", "btDeleteBill")
         Assert.Contains("Bill already cancelled.", page.Html)
         Assert.DoesNotContain("Bill cancelled  successfully.", page.Html)
