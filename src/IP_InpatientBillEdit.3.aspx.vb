@@ -171,7 +171,7 @@ Partial Class IP_InpatientBillEdit
 
 
                     Dim days As Double = Floor(DateDiff(DateInterval.Day, Convert.ToDateTime(fromDate), Convert.ToDateTime(todate)) * 24 * 60 * 60 / 3600)
-                    Dim hr As Double = DateDiff(DateInterval.Day, Convert.ToDateTime(fromDate), Convert.ToDateTime(todate)) * 24 * 60 * 60 / 3600 Mod 1
+                    Dim hr As String = (Convert.ToDateTime(todate) - Convert.ToDateTime(fromDate)).ToString()
                     Dim min As Double = Round(DateDiff(DateInterval.Day, Convert.ToDateTime(fromDate), Convert.ToDateTime(todate)) * 24 * 60 * 60 / 3600 / 24)
                     Dim roomTypeCalc As String = objApp.GetRoomTypeCalc(dt.Rows(i).Item("bd_code"))
                     Dim roomday As Decimal = 0.0

@@ -166,10 +166,9 @@ Partial Class IP_InpatientBillEdit
                             End If
                         End If
                     End If
-                    TodayDate = Val(hfDays.Value)
+                    If hfDays.Value <> "" Then TodayDate = Val(hfDays.Value)
                     ' Admission and discharge on the same date, with release type "D" and a base
-                    ' rent hour of 0, bill one day when the days value is 0. Val("") is 0, so an
-                    ' empty hfDays also qualifies.
+                    ' rent hour of 0, bill one day when the days value is 0.
                     If TodayDate = 0 And occupdate.Date = disdate.Date And loop_Patient.Rows(0).Item("RMC_RELESETYPE").ToString() = "D" And Convert.ToDouble(Getrent) = 0 Then
                         TodayDate = 1
                     End If
@@ -180,8 +179,8 @@ Partial Class IP_InpatientBillEdit
                 days = Math.Floor((DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime).Date, Convert.ToDateTime(rltdate).Date)))
                 Dim DayInHrs As Double
                 DayInHrs = Math.Floor((DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime), Convert.ToDateTime(rltdate)) * 24 * 60 * 60) / 3600)
-                Dim duedays As Double
-                duedays = (DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime), Convert.ToDateTime(rltdate)) * 24 * 60 * 60) / 3600 Mod 1
+                Dim duedays As String
+                duedays = (Convert.ToDateTime(rltdate) - Convert.ToDateTime(occupDateTime)).ToString()
                 Dim hours As Double
                 hours = Math.Round((DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime), Convert.ToDateTime(rltdate)) * 24 * 60 * 60) / 3600 / 24)
                 Dim CalcRoom As String

@@ -64,6 +64,21 @@ Public Class RoomRentTests
             Select(Function(c) page.Value("rptRoomRentDetl$" & c)))
     End Sub
 
+    ''' <summary>Room A moves to a bed of a half-day room type and is released at 14:30: 3 days and 4.5 hours.</summary>
+    <Fact>
+    Public Sub AHalfDayRoomBillsHalfADayAndTheDetailCountsTheDaysWhenNoneAreTyped()
+        Admit("65")
+        Db.Execute("INSERT INTO rt_room_type VALUES ('HLF', 'Day Care', 'Y') ON CONFLICT DO NOTHING; INSERT INTO bd_bed VALUES ('BH1', 'H-1', 'HLF', 'DLX', 'N') ON CONFLICT DO NOTHING;
+            UPDATE rm_room_occupancy SET bd_code = 'BH1', rmd_relesedate = '2024-03-04 14:30' WHERE rm_slno = 'A65'")
+        Dim page = Load(New Browser().SignIn(), "65")
+        Assert.Equal({"3.5", "8750.00"}, {"lblDays", "txtTotalNet"}.Select(Function(c) page.Value(RoomA & c)))
+        ' The days of a room cleared, then the room picked: the detail counts the half day, or the grace day of room B.
+        page.PostBack("__EVENTTARGET", "btnRentCorr", "hfRtCode", "SGL", "hfRmSlno", "A65", "hfOccupBy", "P", "hfDays", "", "hfIndex", "0")
+        Assert.Equal("3.5", page.Value("rptRoomRentDetl$ctl01$hidDays"))
+        page.PostBack("__EVENTTARGET", "btnRentCorr", "hfRtCode", "WRD", "hfRmSlno", "B65", "hfOccupBy", "P", "hfDays", "", "hfIndex", "1")
+        Assert.Equal("3", page.Value("rptRoomRentDetl$ctl01$hidDays"))
+    End Sub
+
     <Fact>
     Public Sub CorrectingARoomStoresItsRateDiscountAndInsuredFlagAndTheBillFollows()
         Admit("62")
