@@ -19,8 +19,10 @@ Partial Public Class IP_InpatientBillEdit
    Dim RetB As IpDischargeBillBLL = New IpDischargeBillBLL
    BillingDt = RetB.GetLabBillRefundDetailBuBillNo(hdBmcSlNo.Value)
    If BillingDt.Rows.Count > 0 Then
-    ' With no refund rows the repeater is not rebound, so it keeps whatever it showed before.
     rptBillRefund.DataSource = BillingDt
+    rptBillRefund.DataBind()
+   Else
+    rptBillRefund.DataSource = Nothing
     rptBillRefund.DataBind()
    End If
    BindLabBill()

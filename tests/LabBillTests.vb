@@ -76,6 +76,9 @@ Public Class LabBillTests
         Dim page = Load("L7C").PostBack("hdBmcSlNo", "L7C-1", "__EVENTTARGET", "btnLabRefund")
         Assert.Contains("RFL7C", page.Html)
         Assert.Matches("100.00\s*</td>", page.Html)
+        ' Asked again once the refund was withdrawn, the bill shows none.
+        Db.Execute("DELETE FROM rf_refund WHERE bmc_slno = 'L7C-1'")
+        Assert.DoesNotContain("RFL7C", page.PostBack("hdBmcSlNo", "L7C-1", "__EVENTTARGET", "btnLabRefund").Html)
     End Sub
 
 End Class
