@@ -114,7 +114,6 @@ Partial Public Class IP_InpatientBillEdit
 
             strtrnbuttonsts = objdisbil.CheckCreditnotetatus(hddmcslnoforprint.Value.Trim())
 
-            ' This value is reused by the lock checks below.
             If Convert.ToDouble(strtrnbuttonsts) > 0 Then
                 _genFun.RunScript(Me, "ShowError('Warning','Cannot " + mode + " Credit Note Given.');", False)
                 txtPatientID.Focus()
@@ -138,7 +137,7 @@ Partial Public Class IP_InpatientBillEdit
                     getEdusercode = dtcheck.Rows(0).Item("trc_EDUSCODE").ToString()
                     getUserIdforedit = objdisbil.GetUserById(getEdusercode)
 
-                    If Convert.ToDouble(strtrnbuttonsts) > 0 Then
+                    If getEdusercode <> Session("UserCode").ToString() Then
 
                         _genFun.RunScript(Me, "ShowError('Warning','This Discharge Bill is taken for refund by " + getUserIdforedit + " Machine : " + getMachine + " OS User : " + GetOSUser + "');", False)
                         txtPatientID.Focus()
@@ -169,7 +168,7 @@ Partial Public Class IP_InpatientBillEdit
 
                     getUserIdforedit = objdisbil.GetUserById(edusercodeforedit)
 
-                    If Convert.ToDouble(strtrnbuttonsts) > 0 Then
+                    If edusercodeforedit <> Session("UserCode").ToString() Then
 
                         _genFun.RunScript(Me, "ShowError('Warning','Bill is already taken for editing by " + getUserIdforedit + " Machine : " + getMachineforedit + " OS User : " + GetOSUserForEdit + "');", False)
                         txtPatientID.Focus()

@@ -42,13 +42,16 @@ Public Class EditBillTests
     End Sub
 
     <Fact>
-    Public Sub RefusesToEditABillWithAReceiptACreditNoteOrANewerBill()
+    Public Sub RefusesToEditABillWithAReceiptACreditNoteANewerBillOrAnotherUsersLock()
         Dim blockers = {
             ("INSERT INTO rcp_receipt (dmc_slno, mh_code, rcn_amount) VALUES (@p0, 'MH1', 100)", "Cannot edit.Already payment made"),
             ("INSERT INTO crn_credit_note (dmc_slno, crn_amount) VALUES (@p0, 50)", "Cannot edit Credit Note Given."),
             ("INSERT INTO ipc_admission (ip_no, pt_no, mh_code, ipd_date) SELECT 'N' || ip_no, pt_no, mh_code, '2026-02-01' FROM dmc_discharge_bill WHERE dmc_slno = @p0; " &
              "INSERT INTO dmc_discharge_bill (dmc_slno, dm_no, dmd_date, ip_no, pt_no, mh_code, dmc_cacr) SELECT 'N' || dmc_slno, 'N' || dm_no, '2026-02-05', 'N' || ip_no, pt_no, mh_code, 'C' FROM dmc_discharge_bill WHERE dmc_slno = @p0",
-             "Cannot edit this bill, Already another bill is raised.")}
+             "Cannot edit this bill, Already another bill is raised."),
+            ("INSERT INTO us_user VALUES ('CLERK2', 'Meena Iyer', 'MH1') ON CONFLICT DO NOTHING; " &
+             "INSERT INTO trc_trans_lock (trc_moduleslno, trc_machine, trc_osuser, trc_eduscode) VALUES (@p0, 'WS-07', 'meena', 'CLERK2')",
+             "Bill is already taken for editing by Meena Iyer Machine : WS-07 OS User : meena")}
         For Each blocker In blockers
             Dim id = NewBill()
             Db.Execute(blocker.Item1, "DM" & id)
