@@ -137,9 +137,8 @@ Partial Public Class IP_InpatientBillEdit
         ' hidTaxreqd is not set in this method, so it carries whatever value the page posted or
         ' started with.
         If hidTaxenabled.Value <> "N" And hidTaxreqd.Value = "Y" Then
-            ' This runs on every request, so with slab tax on, the box is checked again on each
-            ' postback even if the user cleared it.
-            If hidTaxwithslab.Value = "Y" Then
+            ' With slab tax on, the box starts checked; on a postback it keeps the user's choice.
+            If hidTaxwithslab.Value = "Y" And Not IsPostBack Then
                 chkIncludeTax.Checked = True
             End If
             chkIncludeTax.Visible = True

@@ -115,6 +115,12 @@ Public Class RoomRentTests
             page.PostBack("btnTaxSetting", "Button")
             Assert.Equal("972.00 75.00 540.00", Stored("63", "tottax"))
             Assert.Equal("G18 G5 G18", Stored("63", "rmc_taxcode"))
+            ' Unticked, the box stays so and the rooms are stored without tax.
+            Dim fields = page.FormFields()
+            fields.Remove("chkIncludeTax")
+            fields("btnTaxSetting") = "Button"
+            page.Post(Browser.PagePath, fields)
+            Assert.Equal("0.00 0.00 0.00", Stored("63", "tottax"))
         Finally
             Db.Execute("DELETE FROM rsc_room_tax_slab WHERE rsc_txcode IN ('G5', 'G18'); UPDATE ipc_param SET ipc_taxwithslab = 'N'")
         End Try
