@@ -133,7 +133,7 @@ Partial Class IP_InpatientBillEdit
                         drFooter("RPN_COPAYMENTPER") = DirectCast(.Items(i).FindControl("hidCoPaymentPer"), HtmlInputHidden).Value
                         drFooter("RPN_COPAYMENT") = DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value
                         drFooter("rpc_scheme") = DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
-                        If (SlNo <> CDbl(hdSelectedSlNo.Value)) Then
+                        If (HidRptLabBottomEdit.Value <> "E" OrElse SlNo <> CDbl(hdSelectedSlNo.Value)) Then
                             If (DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "Y") Then
                                 scCoPayFoot = scCoPayFoot + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value)
                             ElseIf (DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "N") Then
