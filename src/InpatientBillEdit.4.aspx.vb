@@ -117,7 +117,7 @@ Partial Class IP_InpatientBillEdit
                 ipadmissDT = objdisbil.GET_IPADMISDATA(hidipno.Value, Session("HoCode").ToString())
 
                 ' The Else of this test shows "Patient already discharged".
-                If ipadmissDT.Rows.Count > 0 Or hidmode.Value = "E" Then
+                If ipadmissDT.Rows.Count > 0 Then
                     hidTaxreqd.Value = ipadmissDT.Rows(0)("IPC_TAXREQ").ToString
                     ' Tax columns show unless tax is switched off with "N". ShoudCollectTax then
                     ' decides whether each charge line carries tax at all.

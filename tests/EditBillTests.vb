@@ -63,6 +63,13 @@ Public Class EditBillTests
     End Sub
 
     <Fact>
+    Public Sub RebuildingTheBillOfADischargedAdmissionSaysSo()
+        Dim id = NewBill()
+        Db.Execute("UPDATE ipc_admission SET ipc_staus = 'D' WHERE ip_no = @p0", "IP" & id)
+        Assert.Contains("ShowError('Warning','Patient already discharged')", Open(id).PostBack("txtptIDserver", "Button").Html)
+    End Sub
+
+    <Fact>
     Public Sub CancelsTheBillWithItsReasonOnlyOnce()
         Dim id = NewBill()
         Dim page = Open(id).PostBack("__EVENTTARGET", "btDeleteBill", "hfreason", "Raised twice")
