@@ -309,6 +309,15 @@ Partial Class IP_InpatientBillEdit
                     CType(rptRoomRentDetl.Items(gv).FindControl("chkInsured"), HtmlInputCheckBox).Disabled = True
                 End If
             Next
+            If hfDays.Value <> "" Then
+                ' hfIndex must be a valid row index of rptPtRoomSearch. That row receives the
+                ' manual days and this call's tax and discount totals, with two decimals,
+                ' before the footer sums the rows.
+                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("lblDays"), TextBox).Text = FormatNumber(hfDays.Value, 2)
+                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("hfRmDays"), HtmlInputHidden).Value = FormatNumber(hfDays.Value, 2)
+                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("txtTotalTax"), TextBox).Text = FormatNumber(Taxamnt, 2)
+                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("txtDiscount"), TextBox).Text = FormatNumber(discountitem, 2)
+            End If
             Dim tempnetamt As Decimal = 0.0
             Dim tempdiscamt As Decimal = 0.0
             For i As Integer = 0 To rptPtRoomSearch.Items.Count - 1
@@ -326,14 +335,6 @@ Partial Class IP_InpatientBillEdit
             CType(rptRoomRentDetl.Controls(rptRoomRentDetl.Controls.Count - 1).Controls(0).FindControl("txtTottax"), TextBox).Text = FormatNumber(Taxamnt, decimalcount, , , TriState.False)
             CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblTotDiscount"), Label).Text = FormatNumber(tempdiscamt, decimalcount, , , TriState.False)
             CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblnetItem"), Label).Text = FormatNumber(tempnetamt, decimalcount, , , TriState.False)
-            If hfDays.Value <> "" Then
-                ' hfIndex must be a valid row index of rptPtRoomSearch. That row receives the
-                ' manual days and this call's tax and discount totals, with two decimals.
-                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("lblDays"), TextBox).Text = FormatNumber(hfDays.Value, 2)
-                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("hfRmDays"), HtmlInputHidden).Value = FormatNumber(hfDays.Value, 2)
-                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("txtTotalTax"), TextBox).Text = FormatNumber(Taxamnt, 2)
-                CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("txtDiscount"), TextBox).Text = FormatNumber(discountitem, 2)
-            End If
         Catch ex As Exception
 
             ' Exceptions are logged and not rethrown, so the page renders whatever was bound

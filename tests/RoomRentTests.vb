@@ -62,6 +62,9 @@ Public Class RoomRentTests
         Assert.Equal({"Nursing", "500.00", "1500.00", "Room Rent", "2000.00", "10.00", "600.00", "5400.00"},
             {"ctl01$txtCategory", "ctl01$txtRate", "ctl01$lblGross", "ctl02$txtCategory", "ctl02$txtRate", "ctl02$txtDiscountPerc", "ctl02$txtDiscount", "ctl02$lblNet"}.
             Select(Function(c) page.Value("rptRoomRentDetl$" & c)))
+        ' The bill recalculated with 5 days typed for room A: its discount joins the footer.
+        page.PostBack("txtptIDserver", "Button", "hfEditRoomFlag", "1", "hfDays", "5", "hfIndex", "0")
+        Assert.Matches("rptPtRoomSearch_ctl03_lblTotDiscount""[^>]*>1000.00<", page.Html)
     End Sub
 
     ''' <summary>Room A moves to a bed of a half-day room type and is released at 14:30: 3 days and 4.5 hours.</summary>
