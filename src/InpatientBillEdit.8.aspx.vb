@@ -90,6 +90,7 @@ Partial Class IP_InpatientBillEdit
 
                     End If
 
+                    rmrate = rmrate.Replace(",", "")
                     oRoomRentDetl.occupBy = Occupby
                     oRoomRentDetl.rmslno = rmslno
                     oRoomRentDetl.pcode = hfCategory.Value
@@ -112,7 +113,7 @@ Partial Class IP_InpatientBillEdit
 
                     If hidFrom.Value = "DAC" And (Val(hfDetIndex.Value) - 1 = i) And (Val(hfDetIndex.Value) > 0) Then
 
-                        dDisPer = (Val(dAmount) * 100) / tmpRoomDiscountAmount
+                        dDisPer = If(tmpRoomDiscountAmount = 0, 0, (Val(dAmount) * 100) / tmpRoomDiscountAmount)
                     Else
 
                         dAmount = (tmpRoomDiscountAmount * Val(dDisPer)) / 100
@@ -220,6 +221,7 @@ Partial Class IP_InpatientBillEdit
                                 If pcCode = rtCode Then
                                     If CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text = "" Then
                                         CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text = ".00"
+                                        lblTotalNet = ".00"
                                     Else
                                         lblTotalNet = CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text
                                     End If
@@ -229,6 +231,7 @@ Partial Class IP_InpatientBillEdit
                                         totRoomRent = CType(rptPtRoomSearch.Items(i).FindControl("lblRent"), TextBox).Text
                                     End If
                                     grossAmount = (Convert.ToDouble(lblTotalNet) * Convert.ToDouble(roomRate))
+                                    ItemRoomRent = ItemRoomRent + grossAmount
 
                                     discountAmount = (grossAmount * Convert.ToDouble(discountPer)) / 100
                                     tmpDecNet = grossAmount - discountAmount
@@ -256,7 +259,7 @@ Partial Class IP_InpatientBillEdit
                                     CType(rptcrdetails.Items(k).FindControl("tblCREAMNT"), HtmlInputText).Value = FormatNumber(decDiscAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     CType(rptcrdetails.Items(k).FindControl("hfNonInsured"), HtmlInputHidden).Value = FormatNumber(coPerc, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     CType(rptcrdetails.Items(k).FindControl("hfCopay"), HtmlInputHidden).Value = FormatNumber(tmpPatCoPerc, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                                    CType(rptcrdetails.Items(k).FindControl("tblDISc"), HtmlInputText).Value = FormatNumber(tmpTotalDiscount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                                    CType(rptcrdetails.Items(k).FindControl("tblDISc"), HtmlInputText).Value = FormatNumber(discountAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                 End If
                             Next
                         Next
