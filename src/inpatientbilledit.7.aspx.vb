@@ -273,7 +273,7 @@ Partial Public Class IP_InpatientBillEdit
 
                 End If
             End If
-            Dim ppenddate As String = dt.Rows(0)("POD_DATE").ToString()
+            Dim ppenddate As String = txtdisdate.Value
 
             _genFun.ConvertToDate(ppenddate, dischardate, "dd/MM/yyyy")
             _genFun.ConvertToDate(ipdate, rfndate, "dd/MM/yyyy")
