@@ -301,7 +301,8 @@ Partial Class IP_InpatientBillEdit
                 rptPtRoomSearch.DataBind()
 
             Else
-
+                rptPtRoomSearch.DataSource = dt
+                rptPtRoomSearch.DataBind()
                 _genFun.RunScript(Me, "ShowError('Warning','No Room Rent details.');", False)
                 txtPatientID.Focus()
             End If
