@@ -330,6 +330,7 @@ Partial Class IP_InpatientBillEdit
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The room rent could not be worked out.');", False)
         End Try
     End Sub
     Private Function GetRoomRentCalc(ByVal ipno As String, ByVal rmslno As String, ByVal occupby As String) As String
@@ -339,6 +340,7 @@ Partial Class IP_InpatientBillEdit
             Return strCalc
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            Throw
         End Try
     End Function
     Private Function GetRoomDaysCalc(ByVal ipno As String, ByVal rmslno As String, ByVal occupby As String) As String
@@ -348,6 +350,7 @@ Partial Class IP_InpatientBillEdit
             Return strCalc
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            Throw
         End Try
     End Function
 

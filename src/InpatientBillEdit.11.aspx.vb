@@ -222,7 +222,7 @@ Partial Public Class IP_InpatientBillEdit
 #Region "btnTaxSetting_Click"
 
     ''' <summary>
-    ''' Errors from the tax recalculation are only logged, and the user gets no message.
+    ''' The tax recalculation logs its own errors and tells the user of them.
     ''' </summary>
     Protected Sub btnTaxSetting_Click(sender As Object, e As EventArgs) Handles btnTaxSetting.Click
         Try

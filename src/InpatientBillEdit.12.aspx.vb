@@ -303,6 +303,7 @@ Partial Class IP_InpatientBillEdit
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The room rent tax could not be worked out.');", False)
         End Try
     End Sub
 

@@ -1229,8 +1229,10 @@ Partial Class IP_InpatientBillEdit
                 End If
             End If
         Catch ex As Exception
-            ' Exceptions are logged with the method name and request URL and are not rethrown.
+            ' Exceptions are logged with the method name and request URL and are not rethrown;
+            ' the user is told the bill could not be loaded.
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The bill could not be loaded.');", False)
         End Try
     End Sub
 

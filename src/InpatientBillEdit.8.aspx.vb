@@ -156,6 +156,7 @@ Partial Class IP_InpatientBillEdit
             _genFun.RunScript(Me, "$('#divPatientRoomRentDetl').addClass('RoomRentDetailShow');", True)
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The room rent could not be corrected.');", False)
         End Try
 
     End Sub
@@ -271,6 +272,7 @@ Partial Class IP_InpatientBillEdit
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The room rent total could not be worked out.');", False)
         End Try
     End Sub
 

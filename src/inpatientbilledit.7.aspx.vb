@@ -89,6 +89,7 @@ Partial Public Class IP_InpatientBillEdit
             End If
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The surgery charges could not be read.');", False)
         End Try
     End Sub
 
@@ -111,6 +112,7 @@ Partial Public Class IP_InpatientBillEdit
             End If
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            Throw
         End Try
     End Sub
 
@@ -133,6 +135,7 @@ Partial Public Class IP_InpatientBillEdit
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            Throw
         End Try
     End Sub
 

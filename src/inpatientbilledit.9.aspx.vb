@@ -327,7 +327,7 @@ Partial Class IP_InpatientBillEdit
             Next
 
             ' The footer is the last control of the repeater. A repeater without a footer holding
-            ' these textboxes makes the cast fail, which is logged below.
+            ' these textboxes makes the cast fail, which is logged and reported below.
             CType(rptRoomRentDetl.Controls(rptRoomRentDetl.Controls.Count - 1).Controls(0).FindControl("lblGrossAmount"), TextBox).Text = FormatNumber(grossitem, decimalcount, , , TriState.False)
             CType(rptRoomRentDetl.Controls(rptRoomRentDetl.Controls.Count - 1).Controls(0).FindControl("lblnetItem"), TextBox).Text = FormatNumber(netitem, decimalcount, , , TriState.False)
             CType(rptRoomRentDetl.Controls(rptRoomRentDetl.Controls.Count - 1).Controls(0).FindControl("lblCocession"), TextBox).Text = FormatNumber(discountitem, decimalcount, , , TriState.False)
@@ -337,9 +337,10 @@ Partial Class IP_InpatientBillEdit
             CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblnetItem"), Label).Text = FormatNumber(tempnetamt, decimalcount, , , TriState.False)
         Catch ex As Exception
 
-            ' Exceptions are logged and not rethrown, so the page renders whatever was bound
-            ' before the failure.
+            ' Exceptions are logged and reported, not rethrown, so the page renders whatever
+            ' was bound before the failure.
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The room rent detail could not be worked out.');", False)
         End Try
     End Sub
 #End Region
