@@ -285,6 +285,7 @@ Partial Class IP_InpatientBillEdit
             _genFun.RunScript(Me, "adjheight();", False)
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The procedure line could not be changed.');", False)
         End Try
     End Sub
 End Class

@@ -373,9 +373,10 @@ Partial Public Class IP_InpatientBillEdit
             End If
 
         Catch ex As Exception
-            ' The error is only logged. The user gets no message, and the fields filled before the
-            ' failure stay on the page.
+            ' The error is logged and the user is told; the fields filled before the failure stay
+            ' on the page.
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','The bill could not be opened.');", False)
         End Try
     End Sub
 
