@@ -8,9 +8,6 @@ Imports System.Data
 Imports System.Data.SqlClient
 Partial Class IP_InpatientBillEdit
     Inherits System.Web.UI.Page
-#Region "Properties Region"
-
-#End Region
 
     ''' <summary>
     ''' Reloads the bill lines and fills the footer totals. It then sums the editable detail rows

@@ -6,12 +6,6 @@ Imports Cylaza.Mediware.CAS.Domain
 Partial Public Class IP_InpatientBillEdit
  Inherits System.Web.UI.Page
 
-
-#Region "Declaration "
-
-
-#End Region
-
  Protected Sub btnLabRefund_ServerClick(sender As Object, e As System.EventArgs) Handles btnLabRefund.ServerClick
   Try
 

@@ -10,12 +10,6 @@ Imports System.Reflection
 Partial Class IP_InpatientBillEdit
     Inherits System.Web.UI.Page
 
-#Region "Member Variables"
-#End Region
-
-#Region "Controls"
-#End Region
-
 #Region "SAVE LAB BILL"
     Protected Sub btnLabSave_Click(sender As Object, e As System.EventArgs) Handles btnLabSave.Click
 
