@@ -54,7 +54,7 @@ Partial Public Class IP_InpatientBillEdit
         Dim getstatus As String
 
         Dim cnt As Integer
-        Dim PostFlg, getmodule, strtrnbuttonsts As String
+        Dim PostFlg, getmodule, strCncrnote As String
         Dim dtnew, dtcheck As DataTable
         Dim getUserIdforedit, getMachine, GetOSUser, getEdusercode, getMachineforedit, GetOSUserForEdit, edusercodeforedit As String
         Try
@@ -104,7 +104,7 @@ Partial Public Class IP_InpatientBillEdit
             cnt = objdisbil.CheckDuplicateBill(txtPatientID.Value.Trim(), hidipno.Value)
 
             ' Any count above zero means another bill exists for this patient and admission.
-            If Convert.ToDouble(cnt) > 0 Then
+            If cnt > 0 Then
                 _genFun.RunScript(Me, "ShowError('Warning','Cannot " + mode + " this bill, Already another bill is raised.');", False)
                 txtPatientID.Focus()
                 Return False
@@ -112,9 +112,9 @@ Partial Public Class IP_InpatientBillEdit
 
             'Checking Duplicate Credit Note Given
 
-            strtrnbuttonsts = objdisbil.CheckCreditnotetatus(hddmcslnoforprint.Value.Trim())
+            strCncrnote = objdisbil.CheckCreditnotetatus(hddmcslnoforprint.Value.Trim())
 
-            If Convert.ToDouble(strtrnbuttonsts) > 0 Then
+            If Convert.ToDouble(strCncrnote) > 0 Then
                 _genFun.RunScript(Me, "ShowError('Warning','Cannot " + mode + " Credit Note Given.');", False)
                 txtPatientID.Focus()
                 Return False
@@ -124,7 +124,6 @@ Partial Public Class IP_InpatientBillEdit
 
             getmodule = objdisbil.GetModuleCount(hddmcslnoforprint.Value.Trim())
 
-            dtcheck = New DataTable
             ' Any pending module entry blocks the action, whether or not a lock row was found, so
             ' the last-editor check below is reached only when the count is zero.
             If Convert.ToDouble(getmodule) > 0 Then
@@ -154,7 +153,6 @@ Partial Public Class IP_InpatientBillEdit
 
             '---------If uploaded bill is not still finally aved
 
-            dtnew = New DataTable
             dtnew = objdisbil.ChecksystemDetails(hddmcslnoforprint.Value)
 
             ' When no lock row comes back, the action is allowed.

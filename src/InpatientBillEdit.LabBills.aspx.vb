@@ -24,42 +24,21 @@ Partial Class IP_InpatientBillEdit
     Protected Sub btLabBill_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btLabBill.Click
         Try
             Dim UpToDate As DateTime
-            Dim dtUp As DataTable
-            Dim totVisitAmntStr As String
-            Dim totVisitAmnt As Double
-            Dim PtPayable As Double
-            Dim PtPayableStr As String
-            Dim OtherAmt As Double
-            Dim OtherAmtStr As String
-            Dim BmcSlNo As String = ""
-            Dim CtSlno As String = ""
-            Dim GroAmt As String = ""
-            Dim DisCamt As String = ""
-            Dim NetAmt As String = ""
-            Dim CoPayment As String = ""
-            Dim CoPayPer As String = ""
-            Dim InsApprAmt As String = ""
-            totVisitAmnt = 0.0 : PtPayable = 0.0 : OtherAmt = 0.0 : totVisitAmntStr = ""
-            PtPayableStr = "" : OtherAmtStr = ""
             _genFun.ConvertToDate(hdUpToDate.Value, UpToDate, "dd/MM/yyyy hh:mm:ss tt")
             dt = _billEditBll.GetBillEditLabData(hidipno.Value, UpToDate, "")
             If dt.Rows.Count > 0 Then
                 DmcSlNo = dt.Rows(0)("dmc_slno").ToString
                 LabDt = _billEditBll.GetBillEditLabTopData(hidipno.Value, DmcSlNo)
-                Dim dv As New DataView(dt)
-                Dim dtSubBill As New DataTable
-                dtSubBill = dv.ToTable(True, "BM_NO")
                 rptLabBills.DataSource = LabDt
                 rptLabBills.DataBind()
-                Dim BMNconcession = LabDt.Compute("sum(BMN_GROAMT)", "")
-                Dim Controls = rptLabBills.Controls(rptLabBills.Controls.Count - 1).Controls(0)
-                DirectCast(Controls.FindControl("FootGrAmt"), Label).Text = LabDt.Compute("sum(BMN_GROAMT)", "")
-                DirectCast(Controls.FindControl("FootrDiscount"), Label).Text = LabDt.Compute("sum(BMN_DISAMT)", "")
-                DirectCast(Controls.FindControl("FootrRefund"), Label).Text = LabDt.Compute("sum(BMN_REFUND)", "")
-                DirectCast(Controls.FindControl("FootrNetAmnt"), Label).Text = LabDt.Compute("sum(BMN_NETAMT)", "")
-                DirectCast(Controls.FindControl("FootrCoPay"), Label).Text = LabDt.Compute("sum(RPN_TOTCOPAYMENT)", "")
-                DirectCast(Controls.FindControl("FootrPatientPay"), Label).Text = LabDt.Compute("sum(RPN_PTPAYABLE)", "")
-                DirectCast(Controls.FindControl("FootrCredit"), Label).Text = LabDt.Compute("sum(BMN_CREDIT)", "")
+                Dim footer = rptLabBills.Controls(rptLabBills.Controls.Count - 1).Controls(0)
+                DirectCast(footer.FindControl("FootGrAmt"), Label).Text = LabDt.Compute("sum(BMN_GROAMT)", "")
+                DirectCast(footer.FindControl("FootrDiscount"), Label).Text = LabDt.Compute("sum(BMN_DISAMT)", "")
+                DirectCast(footer.FindControl("FootrRefund"), Label).Text = LabDt.Compute("sum(BMN_REFUND)", "")
+                DirectCast(footer.FindControl("FootrNetAmnt"), Label).Text = LabDt.Compute("sum(BMN_NETAMT)", "")
+                DirectCast(footer.FindControl("FootrCoPay"), Label).Text = LabDt.Compute("sum(RPN_TOTCOPAYMENT)", "")
+                DirectCast(footer.FindControl("FootrPatientPay"), Label).Text = LabDt.Compute("sum(RPN_PTPAYABLE)", "")
+                DirectCast(footer.FindControl("FootrCredit"), Label).Text = LabDt.Compute("sum(BMN_CREDIT)", "")
                 Dim LabDtSlno As String = LabDt.Rows(LabDt.Rows.Count - 1)("BMC_SLNO").ToString
                 dt = _billEditBll.GetBillEditLabDetlData(LabDtSlno)
                 rptLabBillBottom.DataSource = dt
@@ -93,12 +72,12 @@ Partial Class IP_InpatientBillEdit
         Try
             Dim dtBillDetl As New DataTable
             Dim drFooter As DataRow
-            Dim RowsCount, SlNo, IsPresent As Integer
+            Dim SlNo, IsPresent As Integer
             Dim FootTotamt, FootTotDis, FootTotRefund, FootTotDisAmnt, FootTotPayable As Double
             Dim FootTotCashPay, FootTotCoPay, FootTotCredit, FootCoPaySum As Double
-            Dim scCoPayFoot, scCreditFoot As Double
-            SlNo = 0 : RowsCount = 0 : IsPresent = 0
-            scCoPayFoot = 0.0 : FootTotamt = 0.0 : FootTotDis = 0.0 : FootTotRefund = 0.0 : FootTotPayable = 0.0
+            Dim FootPtPayable, FootNetAmnt As Double
+            SlNo = 0 : IsPresent = 0
+            FootPtPayable = 0.0 : FootTotamt = 0.0 : FootTotDis = 0.0 : FootTotRefund = 0.0 : FootTotPayable = 0.0
             FootTotCoPay = 0.0 : FootTotCashPay = 0.0 : FootTotCredit = 0.0
 
             dtBillDetl.Columns.Add("Slno")
@@ -135,9 +114,9 @@ Partial Class IP_InpatientBillEdit
                         drFooter("rpc_scheme") = DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
                         If (HidRptLabBottomEdit.Value <> "E" OrElse SlNo <> CDbl(hdSelectedSlNo.Value)) Then
                             If (DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "Y") Then
-                                scCoPayFoot = scCoPayFoot + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value)
+                                FootPtPayable = FootPtPayable + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidCoPayment"), HtmlInputHidden).Value)
                             ElseIf (DirectCast(.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "N") Then
-                                scCoPayFoot = scCoPayFoot + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidNetAmnt"), HtmlInputHidden).Value)
+                                FootPtPayable = FootPtPayable + Convert.ToDouble(DirectCast(.Items(i).FindControl("hidNetAmnt"), HtmlInputHidden).Value)
                             End If
                         End If
                         dtBillDetl.Rows.Add(drFooter)
@@ -167,22 +146,22 @@ Partial Class IP_InpatientBillEdit
                     End If
                     dtBillDetl.AcceptChanges()
                     If (DirectCast(c.FindControl("HidFooterScheme"), HtmlInputHidden).Value = "Y") Then
-                        scCoPayFoot = scCoPayFoot + Convert.ToDouble(DirectCast(c.FindControl("txtFooterCoPaymnt"), TextBox).Text)
+                        FootPtPayable = FootPtPayable + Convert.ToDouble(DirectCast(c.FindControl("txtFooterCoPaymnt"), TextBox).Text)
                     ElseIf (DirectCast(c.FindControl("HidFooterScheme"), HtmlInputHidden).Value = "N") Then
-                        scCoPayFoot = scCoPayFoot + Convert.ToDouble(DirectCast(c.FindControl("txtFooterAmount"), TextBox).Text)
+                        FootPtPayable = FootPtPayable + Convert.ToDouble(DirectCast(c.FindControl("txtFooterAmount"), TextBox).Text)
                     End If
-                    FootTotDisAmnt = 0.0 : scCreditFoot = 0.0 : FootCoPaySum = 0.0
+                    FootTotDisAmnt = 0.0 : FootNetAmnt = 0.0 : FootCoPaySum = 0.0
                     FootTotDisAmnt = dtBillDetl.Compute("sum(bmn_disamt)", "")
-                    scCreditFoot = dtBillDetl.Compute("sum(BMN_NETAMT)", "")
+                    FootNetAmnt = dtBillDetl.Compute("sum(BMN_NETAMT)", "")
                     FootCoPaySum = dtBillDetl.Compute("sum(RPN_COPAYMENT)", "")
                     With rptLabBills
                         For i As Integer = 0 To rptLabBills.Items.Count - 1
                             If DirectCast(.Items(i).FindControl("hdLabBmcSlno"), HtmlInputHidden).Value = hdSelectdBmcSlno.Value Then
                                 DirectCast(.Items(i).FindControl("lbDisAmnt"), Label).Text = FootTotDisAmnt
-                                DirectCast(.Items(i).FindControl("lbNetAmnt"), Label).Text = scCreditFoot
+                                DirectCast(.Items(i).FindControl("lbNetAmnt"), Label).Text = FootNetAmnt
                                 DirectCast(.Items(i).FindControl("lbTotCopayment"), Label).Text = FootCoPaySum
-                                DirectCast(.Items(i).FindControl("lbPtPayable"), Label).Text = scCoPayFoot
-                                Dim Credit = scCreditFoot - scCoPayFoot
+                                DirectCast(.Items(i).FindControl("lbPtPayable"), Label).Text = FootPtPayable
+                                Dim Credit = FootNetAmnt - FootPtPayable
                                 DirectCast(.Items(i).FindControl("lbCredit"), Label).Text = Credit
                             End If
                             FootTotamt = FootTotamt + Convert.ToDouble(DirectCast(.Items(i).FindControl("lbGroAmnt"), Label).Text)
@@ -257,30 +236,30 @@ Partial Class IP_InpatientBillEdit
     End Sub
     Protected Sub btLabBottomRate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btLabBottomRate.Click
         Try
-            Dim CoPayValue, FootCopayAmount, Fqty, frate, FDisAmnt, FCoper, CoPayAmnt As Double
+            Dim CoPayValue, FNetAmount, Fqty, frate, FDisPer, FCoper, FDisAmnt As Double
             Dim CoPayScheme As String : CoPayScheme = ""
-            FootCopayAmount = 0.0 : Fqty = 0.0 : frate = 0.0 : FDisAmnt = 0.0 : FCoper = 0.0 : CoPayAmnt = 0.0 : CoPayValue = 0.0
+            FNetAmount = 0.0 : Fqty = 0.0 : frate = 0.0 : FDisPer = 0.0 : FCoper = 0.0 : FDisAmnt = 0.0 : CoPayValue = 0.0
             With rptLabBillBottom.Controls(rptLabBillBottom.Controls.Count - 1).Controls.Item(0)
                 Fqty = DirectCast(.FindControl("txtFooterQty"), TextBox).Text
                 frate = DirectCast(.FindControl("txtFooterRate"), TextBox).Text
-                FDisAmnt = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
-                CoPayAmnt = DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text
+                FDisPer = DirectCast(.FindControl("txtFooterDis"), TextBox).Text
+                FDisAmnt = DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text
                 FCoper = DirectCast(.FindControl("txtFooterCoPercent"), TextBox).Text
 
-                CoPayAmnt = frate * Fqty * FDisAmnt / 100
-                FootCopayAmount = frate * Fqty - CoPayAmnt
+                FDisAmnt = frate * Fqty * FDisPer / 100
+                FNetAmount = frate * Fqty - FDisAmnt
                 Dim groamt As Double = frate * Fqty
                 If FCoper > 0.0 Then
                     CoPayScheme = _billEditBll.GetBillEditInsuraceCopay(txtPatientID.Value)
                     If CoPayScheme = "N" Then
-                        CoPayValue = FootCopayAmount * FCoper / 100
+                        CoPayValue = FNetAmount * FCoper / 100
                     ElseIf CoPayScheme = "G" Then
                         CoPayValue = groamt * FCoper / 100
                     End If
                     DirectCast(.FindControl("txtFooterCoPaymnt"), TextBox).Text = CoPayValue
                 End If
-                DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text = CoPayAmnt
-                DirectCast(.FindControl("txtFooterAmount"), TextBox).Text = FootCopayAmount
+                DirectCast(.FindControl("txtFooterDisAmnt"), TextBox).Text = FDisAmnt
+                DirectCast(.FindControl("txtFooterAmount"), TextBox).Text = FNetAmount
             End With
             _genFun.RunScript(Me, "adjheight();", False)
         Catch ex As Exception

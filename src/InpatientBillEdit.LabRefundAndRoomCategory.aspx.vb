@@ -9,9 +9,7 @@ Partial Public Class IP_InpatientBillEdit
  Protected Sub btnLabRefund_ServerClick(sender As Object, e As System.EventArgs) Handles btnLabRefund.ServerClick
   Try
 
-   Dim BillingDt As DataTable = New DataTable
-   Dim RetB As IpDischargeBillBLL = New IpDischargeBillBLL
-   BillingDt = RetB.GetLabBillRefundDetailBuBillNo(hdBmcSlNo.Value)
+   Dim BillingDt As DataTable = objdisbil.GetLabBillRefundDetailBuBillNo(hdBmcSlNo.Value)
    If BillingDt.Rows.Count > 0 Then
     rptBillRefund.DataSource = BillingDt
     rptBillRefund.DataBind()
@@ -42,19 +40,6 @@ Partial Public Class IP_InpatientBillEdit
 
  Private Sub BindLabBill(Optional ByVal dmcSlno As String = "")
   Try
-   Dim collHead As String = ""
-   Dim taxname As String = ""
-   Dim chargename As String = ""
-   Dim phycode As String = ""
-   Dim PhyName As String = ""
-   Dim Rccode As String = ""
-   Dim BmnDisPer As Double = 0
-   Dim BmnDisAmt As Double = 0
-   Dim RpnPtPayable As Double = 0
-   Dim TaxAmnt As Double = 0
-   Dim Rate As Double = 0
-   Dim Qty As Double = 0
-   Dim Amnt As Double = 0
    Dim BmnDate As Date
    ' The stored date uses a 12-hour clock with an AM/PM marker.
    _genFun.ConvertToDate(hdUpToDate.Value, BmnDate, "dd/MM/yyyy hh:mm:ss tt")
@@ -63,10 +48,8 @@ Partial Public Class IP_InpatientBillEdit
     ' When the first row has no dmc_slno, a single space is passed on, not an empty string.
     dmcSlno = CStr(IIf(IsDBNull(dt.Rows(0).Item("dmc_slno")), " ", dt.Rows(0).Item("dmc_slno").ToString()))
     LabDt = _billEditBll.GetBillEditLabTopData(hidipno.Value, dmcSlno)
-    Dim dt_DistinctBillNo As DataTable = dt.DefaultView.ToTable(True, "BM_NO")
     rptLabBills.DataSource = LabDt
     rptLabBills.DataBind()
-    Dim strGroAmt As String = CStr(LabDt.Compute("sum(BMN_GROAMT)", ""))
     ' The footer is taken as the last child of the repeater, so this needs a FooterTemplate.
     ' Without one, FindControl returns Nothing and the label writes throw into the Catch below.
     Dim ctr As Control = rptLabBills.Controls(rptLabBills.Controls.Count - 1).Controls(0)
@@ -82,7 +65,6 @@ Partial Public Class IP_InpatientBillEdit
     CType(ctr.FindControl("FootrCredit"), Label).Text = FormatNumber(Convert.ToDecimal(LabDt.Compute("sum(BMN_CREDIT)", "")), decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
     CType(ctr.FindControl("FootrPtpaytax"), Label).Text = FormatNumber(Convert.ToDecimal(LabDt.Compute("sum(TAXCH)", "")), decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
     CType(ctr.FindControl("FootrCredittax"), Label).Text = FormatNumber(Convert.ToDecimal(LabDt.Compute("sum(TAXCR)", "")), decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-    ctr = Nothing
 
     ' The detail grid only shows the last header row's BMC_SLNO. This also replaces dt, the lab
     ' data loaded above.

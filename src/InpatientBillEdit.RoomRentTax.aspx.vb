@@ -16,74 +16,28 @@ Partial Class IP_InpatientBillEdit
     Public Sub TaxSettingCalculation()
         Try
             Dim objaprox As New ApproximateBLL
-            Dim objdischarge As New IpDischargeBillBLL
-            Dim lstrmrent As List(Of RoomRentdetlDto)
 
             Dim dtCatg As DataTable
-            Dim dtRmDetl As DataTable
             Dim lstnoOfDaysnew As List(Of RoomRentdetlDto)
-            Dim Dtmax As String
 
-            Dim OcStMin As DateTime
-            Dim RlsMin As DateTime
-            Dim RlsDate As DateTime
-            Dim DtdischargeMin As DateTime
-
-            Dim strNxtDay As String
-            Dim strhalfdayrent As String
-            Dim strminhrshalfdayrent As String
-            Dim strminhrsfulldayrent As String
-            Dim minhrs As String
-
-            Dim OcSt As DateTime
             Dim rmrent As RoomRentdetlDto
-            Dim blRetslno As Boolean
-            Dim nodays As Decimal
             Dim grandtotaldisc As Double
-            Dim granddiff As Double
-            Dim gtdisc As Double
+            Dim roomTax As Double
+            Dim totalNet As Double
             Dim Taxcalc As Boolean
             Dim totaxamount As Double
             Dim grndtotTax As Double
-            Dim subrate As String
-            Dim tottaxamt As String
-            Dim principlefamount As Double
-            Dim orgtaxamt As Double
+            Dim roomDays As String
+            Dim TotalAmt As Double
+            Dim InTaxableAmt As Double
             Dim Taxamount As Double
             Dim Taxperamount As Double
 
             _genFun.CheckSession()
 
-            strNxtDay = "N"
-            strhalfdayrent = "N"
-            strminhrshalfdayrent = "N"
-            strminhrsfulldayrent = "N"
-            minhrs = "0"
-
-            Dim dtparm As New DataTable
-
-            dtparm = objaprox.GetIPParamDetails(Session("HoCode").ToString())
-            If dtparm.Rows.Count > 0 Then
-                strNxtDay = IIf(IsDBNull(dtparm.Rows(0)("ipc_nextdayrent_inapprox")), "Y", dtparm.Rows(0)("ipc_nextdayrent_inapprox"))
-                strhalfdayrent = IIf(IsDBNull(dtparm.Rows(0)("IPC_HALFDAYROOMRENT")), "N", dtparm.Rows(0)("IPC_HALFDAYROOMRENT"))
-                strminhrshalfdayrent = IIf(IsDBNull(dtparm.Rows(0)("IPN_MINHRFORHALFDAYRENT")), "0", dtparm.Rows(0)("IPN_MINHRFORHALFDAYRENT"))
-                strminhrsfulldayrent = IIf(IsDBNull(dtparm.Rows(0)("IPN_MINHRFORFULLDAYRENT")), "2", dtparm.Rows(0)("IPN_MINHRFORFULLDAYRENT"))
-                minhrs = IIf(IsDBNull(dtparm.Rows(0)("IPN_GRACEHOUR")), "2", dtparm.Rows(0)("IPN_GRACEHOUR"))
-            End If
-
-            Dtmax = ""
-
-            dtCatg = New DataTable
-            dtRmDetl = New DataTable
-            RlsMin = Nothing
-            OcStMin = Nothing
-
-            lstrmrent = New List(Of RoomRentdetlDto)
-            nodays = 0
-            subrate = "0"
-            tottaxamt = ""
+            roomDays = "0"
             Taxcalc = False
-            granddiff = 0
+            roomTax = 0
             grndtotTax = 0
 
             If chkIncludeTax.Checked = True Then
@@ -100,18 +54,12 @@ Partial Class IP_InpatientBillEdit
 
                     rmrent.rmslno = CType(rptPtRoomSearch.Items(r).FindControl("hidrmslno"), HtmlInputHidden).Value
                     rmrent.rtcode = CType(rptPtRoomSearch.Items(r).FindControl("hfRtCode"), HtmlInputHidden).Value
-                    Dim occupdate As String = CType(rptPtRoomSearch.Items(r).FindControl("hfOccupDate"), HtmlInputHidden).Value
-                    Dim releasedate As String = CType(rptPtRoomSearch.Items(r).FindControl("hfReleaseDate"), HtmlInputHidden).Value
-
-                    _genFun.ConvertToDate(occupdate, OcSt, "dd/MM/yyyy hh:mm:ss tt")
-                    _genFun.ConvertToDate(releasedate, RlsDate, "dd/MM/yyyy hh:mm:ss tt")
-                    _genFun.ConvertToDate(hidDischarge.Value, DtdischargeMin, "dd/MM/yyyy hh:mm:ss tt")
 
                     Dim rtcode = CType(rptPtRoomSearch.Items(r).FindControl("hfRtCode"), HtmlInputHidden).Value
                     Dim Occupby = CType(rptPtRoomSearch.Items(r).FindControl("hFoccupBy"), HtmlInputHidden).Value
 
-                    subrate = CType(rptPtRoomSearch.Items(r).FindControl("hfRmDays"), HtmlInputHidden).Value
-                    granddiff = 0
+                    roomDays = CType(rptPtRoomSearch.Items(r).FindControl("hfRmDays"), HtmlInputHidden).Value
+                    roomTax = 0
                     grandtotaldisc = 0
 
                     dtCatg = objdisbil.GetCategoryWiseDetl(rmrent.rmslno, hidipno.Value, rtcode, Occupby, "")
@@ -154,14 +102,14 @@ Partial Class IP_InpatientBillEdit
                             Dim Taxper1 As Double = Convert.ToDouble(rmDetl.Taxper)
                             Dim Taxsper1 As Double = Convert.ToDouble(rmDetl.Taxsplitper)
 
-                            Dim Taxsplite1ramount As Decimal
+                            Dim Taxsplit1ramount As Decimal
                             Dim Taxsplit2ramount As Decimal
                             Dim Taxsplit1ramountch As Decimal
                             Dim Taxsplit2ramountch As Decimal
                             Dim Taxsplit1ramountcr As Decimal
                             Dim Taxsplit2ramountcr As Decimal
 
-                            Taxsplite1ramount = 0
+                            Taxsplit1ramount = 0
                             Taxsplit2ramount = 0
                             Taxsplit1ramountch = 0
                             Taxsplit2ramountch = 0
@@ -171,42 +119,42 @@ Partial Class IP_InpatientBillEdit
                             Dim Rentamnt As Double
 
                             'Get the Rent amount for each type
-                            Rentamnt = (Convert.ToDouble(subrate)) * (Convert.ToDouble(rmDetl.rdnamount))
-                            Dim Diffamt As Double
-                            Dim Diffcoamt As Double
+                            Rentamnt = (Convert.ToDouble(roomDays)) * (Convert.ToDouble(rmDetl.rdnamount))
+                            Dim DiscAmt As Double
+                            Dim CoAmount As Double
                             If hidinslno.Value <> "" Then
                                 If hfcopabased.Value = "G" Then
-                                    Diffamt = Rentamnt * (Convert.ToDouble(rmDetl.discountperc)) / 100
-                                    Diffcoamt = Rentamnt * (Convert.ToDouble(rmDetl.coperc)) / 100
-                                    principlefamount = Rentamnt - Diffamt
+                                    DiscAmt = Rentamnt * (Convert.ToDouble(rmDetl.discountperc)) / 100
+                                    CoAmount = Rentamnt * (Convert.ToDouble(rmDetl.coperc)) / 100
+                                    TotalAmt = Rentamnt - DiscAmt
                                 ElseIf hfcopabased.Value = "N" Then
-                                    Diffamt = Rentamnt * (Convert.ToDouble(rmDetl.discountperc)) / 100
-                                    principlefamount = Rentamnt - Diffamt
-                                    Diffcoamt = principlefamount * (Convert.ToDouble(rmDetl.coperc)) / 100
+                                    DiscAmt = Rentamnt * (Convert.ToDouble(rmDetl.discountperc)) / 100
+                                    TotalAmt = Rentamnt - DiscAmt
+                                    CoAmount = TotalAmt * (Convert.ToDouble(rmDetl.coperc)) / 100
                                 ElseIf hfcopabased.Value = "D" Then
-                                    Diffcoamt = Rentamnt * (Convert.ToDouble(rmDetl.coperc)) / 100
-                                    Diffamt = (Rentamnt - Diffcoamt) * (Convert.ToDouble(rmDetl.discountperc)) / 100
-                                    principlefamount = Rentamnt - Diffamt
+                                    CoAmount = Rentamnt * (Convert.ToDouble(rmDetl.coperc)) / 100
+                                    DiscAmt = (Rentamnt - CoAmount) * (Convert.ToDouble(rmDetl.discountperc)) / 100
+                                    TotalAmt = Rentamnt - DiscAmt
                                 End If
                             Else
-                                Diffamt = Rentamnt * (Convert.ToDouble(rmDetl.discountperc)) / 100
-                                Diffcoamt = Rentamnt * (Convert.ToDouble(rmDetl.coperc)) / 100
-                                principlefamount = Rentamnt - Diffamt
+                                DiscAmt = Rentamnt * (Convert.ToDouble(rmDetl.discountperc)) / 100
+                                CoAmount = Rentamnt * (Convert.ToDouble(rmDetl.coperc)) / 100
+                                TotalAmt = Rentamnt - DiscAmt
                             End If
 
                             If Taxcalc = True Then
                                 If hidTaxbasedon.Value = "Y" Then
-                                    orgtaxamt = principlefamount
+                                    InTaxableAmt = TotalAmt
                                 Else
-                                    orgtaxamt = Rentamnt
+                                    InTaxableAmt = Rentamnt
                                 End If
 
-                                totaxamount = FormatNumber(orgtaxamt * Taxper1 / 100, decimalcount, , , TriState.False)
+                                totaxamount = FormatNumber(InTaxableAmt * Taxper1 / 100, decimalcount, , , TriState.False)
 
                                 If hidTaxenabled.Value = "V" Then
-                                    totaxamount = Math.Round(totaxamount, Convert.ToInt32(decimalcount))
+                                    totaxamount = Math.Round(totaxamount, decimalcount)
                                 Else
-                                    totaxamount = Math.Round(totaxamount, Convert.ToInt32(decimalcount))
+                                    totaxamount = Math.Round(totaxamount, decimalcount)
                                     Dim varAmt As String = FormatNumber(totaxamount, decimalcount, , , TriState.False)
                                     Dim varFirstDotPosition As Integer = InStr(varAmt, ".")
 
@@ -233,30 +181,30 @@ Partial Class IP_InpatientBillEdit
                                 If hidTaxenabled.Value = "Y" Then
                                     If Taxsper1 > 0 Then
 
-                                        Taxsplite1ramount = totaxamount * Taxsper1 / 100
-                                        Taxsplit2ramount = totaxamount - Taxsplite1ramount
+                                        Taxsplit1ramount = totaxamount * Taxsper1 / 100
+                                        Taxsplit2ramount = totaxamount - Taxsplit1ramount
                                     End If
                                 Else
-                                    Taxsplite1ramount = 0
+                                    Taxsplit1ramount = 0
                                     Taxsplit2ramount = 0
                                 End If
 
                                 If rmDetl.rpcscheme = "Y" Then
-                                    Taxsplit1ramountch = Taxsplite1ramount * (Convert.ToDouble(rmDetl.coperc)) / 100
-                                    Taxsplit1ramountch = Math.Round(Taxsplit1ramountch, Convert.ToInt32(decimalcount))
-                                    Taxsplit1ramountcr = Taxsplite1ramount - Taxsplit1ramountch
+                                    Taxsplit1ramountch = Taxsplit1ramount * (Convert.ToDouble(rmDetl.coperc)) / 100
+                                    Taxsplit1ramountch = Math.Round(Taxsplit1ramountch, decimalcount)
+                                    Taxsplit1ramountcr = Taxsplit1ramount - Taxsplit1ramountch
 
                                     Taxsplit2ramountch = Taxsplit2ramount * (Convert.ToDouble(rmDetl.coperc)) / 100
-                                    Taxsplit2ramountch = Math.Round(Taxsplit2ramountch, Convert.ToInt32(decimalcount))
+                                    Taxsplit2ramountch = Math.Round(Taxsplit2ramountch, decimalcount)
                                     Taxsplit2ramountcr = Taxsplit2ramount - Taxsplit2ramountch
 
                                     Taxamount = totaxamount * (Convert.ToDouble(rmDetl.coperc)) / 100
-                                    Taxamount = Math.Round(Taxamount, Convert.ToInt32(decimalcount))
+                                    Taxamount = Math.Round(Taxamount, decimalcount)
                                     Taxperamount = totaxamount - Taxamount
                                 Else
                                     Taxamount = totaxamount
-                                    Taxperamount = FormatNumber(0, -1, , , TriState.False)
-                                    Taxsplit1ramountch = Taxsplite1ramount
+                                    Taxperamount = 0
+                                    Taxsplit1ramountch = Taxsplit1ramount
                                     Taxsplit2ramountch = Taxsplit2ramount
                                     Taxsplit1ramountcr = 0
                                     Taxsplit2ramountcr = 0
@@ -264,7 +212,7 @@ Partial Class IP_InpatientBillEdit
                                 rmDetl.Tottax = FormatNumber(totaxamount, decimalcount, , , TriState.False)
                                 rmDetl.Tottaxch = FormatNumber(Taxamount, decimalcount, , , TriState.False)
                                 rmDetl.Tottaxcr = FormatNumber(Taxperamount, decimalcount, , , TriState.False)
-                                rmDetl.Taxsplit1 = FormatNumber(Taxsplite1ramount, decimalcount, , , TriState.False)
+                                rmDetl.Taxsplit1 = FormatNumber(Taxsplit1ramount, decimalcount, , , TriState.False)
                                 rmDetl.Taxsplit2 = FormatNumber(Taxsplit2ramount, decimalcount, , , TriState.False)
                                 rmDetl.Taxsplit1ch = FormatNumber(Taxsplit1ramountch, decimalcount, , , TriState.False)
                                 rmDetl.Taxsplit2ch = FormatNumber(Taxsplit2ramountch, decimalcount, , , TriState.False)
@@ -283,22 +231,22 @@ Partial Class IP_InpatientBillEdit
                             End If
                             lstnoOfDaysnew.Add(rmDetl)
 
-                            granddiff = granddiff + totaxamount
-                            grandtotaldisc = grandtotaldisc + Diffamt
+                            roomTax = roomTax + totaxamount
+                            grandtotaldisc = grandtotaldisc + DiscAmt
                             grndtotTax = grndtotTax + totaxamount
                         Next
                     End If
 
-                    CType(rptPtRoomSearch.Items(r).FindControl("txtTotalTax"), TextBox).Text = FormatNumber(granddiff, decimalcount, , , TriState.False)
+                    CType(rptPtRoomSearch.Items(r).FindControl("txtTotalTax"), TextBox).Text = FormatNumber(roomTax, decimalcount, , , TriState.False)
                     CType(rptPtRoomSearch.Items(r).FindControl("txtDiscount"), TextBox).Text = FormatNumber(grandtotaldisc, decimalcount, , , TriState.False)
-                    gtdisc = gtdisc + Convert.ToDouble((CType(rptPtRoomSearch.Items(r).FindControl("txtTotalNet"), TextBox).Text))
+                    totalNet = totalNet + Convert.ToDouble((CType(rptPtRoomSearch.Items(r).FindControl("txtTotalNet"), TextBox).Text))
 
                 Next
             End If
             CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblTottax"), Label).Text = FormatNumber(grndtotTax, decimalcount, , , TriState.False)
-            CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblnetItem"), Label).Text = FormatNumber(gtdisc, decimalcount, , , TriState.False)
+            CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblnetItem"), Label).Text = FormatNumber(totalNet, decimalcount, , , TriState.False)
 
-            blRetslno = objdisbil.UpdateRoomRentDetl(lstnoOfDaysnew, "T")
+            objdisbil.UpdateRoomRentDetl(lstnoOfDaysnew, "T")
             GetRoomRentDetailsView(hidipno.Value)
 
         Catch ex As Exception
