@@ -25,8 +25,7 @@ Partial Class IP_InpatientBillEdit
 
             Dim billingBLL As New BillingBLL
             Dim Settings As New SettingsBLL
-            Dim settingsDto As New HospitalSettingsDto
-            settingsDto = Settings.GetHospitalSettings()
+            Dim settingsDto As HospitalSettingsDto = Settings.GetHospitalSettings()
 
             Dim Rcrequired As Boolean = False
             Dim ShoudCollectTax As String = ""
@@ -65,14 +64,14 @@ Partial Class IP_InpatientBillEdit
                     divvip.Style.Add("display", "none")
                 End If
 
-                Dim btobooking As OPBillBLL = New OPBillBLL()
+                Dim advanceBll As OPBillBLL = New OPBillBLL()
                 Dim advance As Decimal = 0.0
                 ' Edit mode passes the bill serial so advances are looked up against that bill. A
                 ' new bill passes an empty serial. chkAllAdvance is passed through in both cases.
                 If hidmode.Value = "E" Then
-                    ipadvanceDT = btobooking.GetAdvance(txtPatientID.Value, Session("HoCode").ToString(), "IP", hddmcslnoforprint.Value, Nothing, hidipno.Value, chkAllAdvance.Checked, Nothing)
+                    ipadvanceDT = advanceBll.GetAdvance(txtPatientID.Value, Session("HoCode").ToString(), "IP", hddmcslnoforprint.Value, Nothing, hidipno.Value, chkAllAdvance.Checked, Nothing)
                 Else
-                    ipadvanceDT = btobooking.GetAdvance(txtPatientID.Value, Session("HoCode").ToString(), "IP", "", Nothing, hidipno.Value, chkAllAdvance.Checked, Nothing)
+                    ipadvanceDT = advanceBll.GetAdvance(txtPatientID.Value, Session("HoCode").ToString(), "IP", "", Nothing, hidipno.Value, chkAllAdvance.Checked, Nothing)
                 End If
                 If ipadvanceDT.Rows.Count > 0 Then
 
@@ -107,8 +106,7 @@ Partial Class IP_InpatientBillEdit
                     End With
                 End If
 
-                Dim dtRoomcatg As New DataTable
-                dtRoomcatg = objdisbil.GetRoomCategoryList(hidipno.Value)
+                Dim dtRoomcatg As DataTable = objdisbil.GetRoomCategoryList(hidipno.Value)
                 If dtRoomcatg.Rows.Count > 0 Then
                     rptRoomcatgory.DataSource = dtRoomcatg
                     rptRoomcatgory.DataBind()
@@ -320,8 +318,7 @@ Partial Class IP_InpatientBillEdit
                         End If
                         'Insurance Ending
 
-                        Dim schemedt As DataTable = New DataTable
-                        schemedt = objdisbil.GetScheme()
+                        Dim schemedt As DataTable = objdisbil.GetScheme()
                         If schemedt.Rows.Count > 0 Then
                             cmbscheme.DataSource = schemedt
                             cmbscheme.DataTextField = schemedt.Columns("SCHEMENAME").ToString
@@ -360,10 +357,6 @@ Partial Class IP_InpatientBillEdit
 
                         Dim slnoo As Integer
                         slnoo = 1
-                        Dim sertotamnt As Decimal = 0
-                        Dim cretotamount As Decimal = 0
-                        Dim maintotptpaytax As Decimal = 0
-                        Dim totcreditamnttax As Decimal = 0
                         ' firstdt is cleared of both columns and rows, because the same table is
                         ' rebuilt on every load before being saved to ViewState. Amount columns
                         ' are typed Double, while co-payment, rate and flag columns hold strings.
@@ -629,7 +622,7 @@ Partial Class IP_InpatientBillEdit
                                 phrow("creditamt") = Val(phrow("netamnt")) - ptpays + Val(phrow("creditamtTax"))
                                 phrow("Retgross") = Val(PharmacybillDT.Rows(r)("Retgross").ToString)
                                 phrow("Retdiscount") = Val(PharmacybillDT.Rows(r)("Retdiscount").ToString)
-                                noninsureds = noninsureds + Val((phninsured))
+                                noninsureds = noninsureds + Val(phninsured)
                                 If Val(phrow("Grossamnt")) > 0 Then
                                     firstdt.Rows.Add(phrow)
                                     slnoo = slnoo + 1
@@ -834,33 +827,11 @@ Partial Class IP_InpatientBillEdit
                         If firstdt.Rows.Count > 0 Then
                             ISAvancecondition = True
                         End If
-                        Dim Apprboj As New ApproximateBLL
-                        Dim nextdayfreeon As Decimal = 0
-                        Dim nextdayfree As Decimal = 0
-                        Dim nextdayfreefull As Decimal = 0
-                        Dim approxParamDT As New DataTable
-                        Dim ipdetlDT As New DataTable
-                        Dim nextdayfreeflag As String = "N"
-                        Dim halfdayflag As String = "N"
-                        Dim halfdaymin As String = "N"
-                        Dim fulldaymin As String = "N"
-                        Dim IpBillDay As New IpDischargeBillBLL
-                        Dim graceday As String = "0"
-                        approxParamDT = Apprboj.GetIPParamDetails(Session("HoCode").ToString())
-                        If approxParamDT.Rows.Count > 0 Then
-                            nextdayfreeflag = IIf(IsDBNull(approxParamDT.Rows(0)("ipc_nextdayrent_inapprox")), "Y", approxParamDT.Rows(0)("ipc_nextdayrent_inapprox"))
-                            halfdayflag = IIf(IsDBNull(approxParamDT.Rows(0)("IPC_HALFDAYROOMRENT")), "N", approxParamDT.Rows(0)("IPC_HALFDAYROOMRENT"))
-                            halfdaymin = IIf(IsDBNull(approxParamDT.Rows(0)("IPN_MINHRFORHALFDAYRENT")), "0", approxParamDT.Rows(0)("IPN_MINHRFORHALFDAYRENT"))
-                            fulldaymin = IIf(IsDBNull(approxParamDT.Rows(0)("IPN_MINHRFORFULLDAYRENT")), "2", approxParamDT.Rows(0)("IPN_MINHRFORFULLDAYRENT"))
-                            graceday = IIf(IsDBNull(approxParamDT.Rows(0)("IPN_GRACEHOUR")), "2", approxParamDT.Rows(0)("IPN_GRACEHOUR"))
-                        End If
-                        Dim rtcode As String = ""
                         If rptPtRoomSearch.Items.Count > 0 Then
                             For d = 0 To rptPtRoomSearch.Items.Count - 1
                                 Dim rmcode As String = CType(rptPtRoomSearch.Items(d).FindControl("hfRtCode"), HtmlInputHidden).Value
                                 Dim rmslno As String = CType(rptPtRoomSearch.Items(d).FindControl("hidrmslno"), HtmlInputHidden).Value
                                 Dim occupby As String = CType(rptPtRoomSearch.Items(d).FindControl("hFoccupBy"), HtmlInputHidden).Value
-                                Dim Days As String = CType(rptPtRoomSearch.Items(d).FindControl("hfRmDays"), HtmlInputHidden).Value
                                 RoomRentDT = objdisbil.GET_ROOMRENTDATA(hidipno.Value, rmcode, rmslno, occupby)
                                 For k = 0 To RoomRentDT.Rows.Count - 1
                                     ninsured = 0
@@ -869,7 +840,6 @@ Partial Class IP_InpatientBillEdit
                                     rmrow("Slno") = slnoo
                                     rmrow("Category") = RoomRentDT.Rows(k)("PCC_DESC").ToString
                                     rmrow("CategoryCode") = RoomRentDT.Rows(k)("PC_CODE").ToString
-                                    Dim roombed As New DataTable
                                     Dim dytext As String = CType(rptPtRoomSearch.Items(d).FindControl("lblDays"), System.Web.UI.WebControls.TextBox).Text
                                     ' Room gross is days from the grid box times the daily rate,
                                     ' rounded to decimalcount places. The discount is not rounded.
@@ -1183,7 +1153,6 @@ Partial Class IP_InpatientBillEdit
             ' three posting flags. If a flag appears in several rows, the last row's date is used.
             If pstprm = "Y" Then
                 Dim pstdt As New DataTable
-                Dim dtamnt As New DataTable
                 Dim billdyBll As New BillingBLL
                 pstdt = billdyBll.GetAccountPostDetails(Session("HoCode"))
                 Dim lbpflg As String = ""

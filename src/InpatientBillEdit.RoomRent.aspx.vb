@@ -14,8 +14,6 @@ Partial Class IP_InpatientBillEdit
         Try
             Dim dt As New DataTable
             Dim dtd As New DataTable
-            Dim dtServDiscount As New DataTable
-            Dim dtresult As New DataTable
             Dim newRow As DataRow
             hftotRoomRent.Value = "0.00"
             rptPtRoomSearch.Visible = True
@@ -32,7 +30,6 @@ Partial Class IP_InpatientBillEdit
             Dim fromDate As DateTime
             _genFun.ConvertToDate(txtcaldate.Value, calDate, "dd/MM/yyyy")
             Dim isVATTax As Boolean = False
-            Dim tocount As Double = 0.0
             Dim discount As Double = 0.0
             Dim istax As Double = 0.0
             Dim TotGrandTax As Double = 0.0
@@ -57,7 +54,6 @@ Partial Class IP_InpatientBillEdit
             End If
             dt = objdisbil.GetPatientRommRentDetails(hfRmSlno.Value, type, ipno, Session("HoCode").ToString(), calDate, hfRtCode.Value)
             If dt.Rows.Count > 0 Then
-                Dim daydiff As Decimal
                 dtd.Columns.Add("Slno")
                 dtd.Columns.Add("BDC_NO")
                 dtd.Columns.Add("rtc_desc")
@@ -80,24 +76,16 @@ Partial Class IP_InpatientBillEdit
                 Dim totRoomDays As String
 
 
-                Dim dv As New DataView(dt)
-
-                Dim dt1 As New DataTable
                 Dim dtParam As New DataTable
                 Dim dtDiscount As New DataTable
-                Dim RoomTaxBasedOn As String = "N"
-                Dim RoomTaxenabled As String = "N"
-                Dim taxroom As String = "N"
-                Dim CopayAfterDiscount As String = "N"
+                Dim halfdayflag As String = "N"
                 Dim ObjIpDischargeBill As New IpDischargeBillBLL
                 Dim HalfDayFromBed As String
 
                 dtParam = objApp.GetIPParamDetails(Session("HoCode").ToString())
                 If dtParam.Rows.Count > 0 Then
-                    taxroom = IIf(IsDBNull(dtParam.Rows(0).Item("ipc_nextdayrent_inapprox")), "Y", dtParam.Rows(0).Item("ipc_nextdayrent_inapprox"))
-                    RoomTaxBasedOn = IIf(IsDBNull(dtParam.Rows(0).Item("IPC_HALFDAYROOMRENT")), "N", dtParam.Rows(0).Item("IPC_HALFDAYROOMRENT"))
+                    halfdayflag = IIf(IsDBNull(dtParam.Rows(0).Item("IPC_HALFDAYROOMRENT")), "N", dtParam.Rows(0).Item("IPC_HALFDAYROOMRENT"))
                     HalfDayFromBed = IIf(IsDBNull(dtParam.Rows(0).Item("IPN_MINHRFORHALFDAYRENT")), "0", dtParam.Rows(0).Item("IPN_MINHRFORHALFDAYRENT"))
-                    CopayAfterDiscount = IIf(IsDBNull(dtParam.Rows(0).Item("IPN_MINHRFORFULLDAYRENT")), "2", dtParam.Rows(0).Item("IPN_MINHRFORFULLDAYRENT"))
                     graceHour = IIf(IsDBNull(dtParam.Rows(0).Item("IPN_GRACEHOUR")), "2", dtParam.Rows(0).Item("IPN_GRACEHOUR"))
                 End If
                 RoomRentBaseHr = ""
@@ -145,12 +133,10 @@ Partial Class IP_InpatientBillEdit
                     HalfDayFromBed = ObjIpDischargeBill.GetIsHalfDayFromBed(dt.Rows(i).Item("BD_CODE").ToString).ToString
 
 
-                    If RoomTaxBasedOn = "N" And dt.Rows(i).Item("RMC_RELESETYPE").ToString = "D" And dt.Rows(i).Item("RMC_OCCUPBY").ToString = "P" And _
+                    If halfdayflag = "N" And dt.Rows(i).Item("RMC_RELESETYPE").ToString = "D" And dt.Rows(i).Item("RMC_OCCUPBY").ToString = "P" And _
                        HalfDayFromBed = "N" Then
                         If fromDate.Date <> todate.Date Then
                             If fromDate.TimeOfDay < todate.TimeOfDay Then
-                                Dim t1 As TimeSpan = fromDate.AddHours(graceHour).TimeOfDay
-                                Dim t2 As TimeSpan = todate.TimeOfDay
                                 If fromDate.AddHours(graceHour).TimeOfDay.Hours < todate.TimeOfDay.Hours Then
                                     totRoomDays = CStr(System.Convert.ToDecimal(totRoomDays) + 1)
                                 End If
@@ -167,14 +153,8 @@ Partial Class IP_InpatientBillEdit
                             _genFun.ConvertToDate(RoomRentBaseHr, todate, "dd/MM/yyyy hh:mm:ss tt")
                         End If
                     End If
-                    daydiff = Floor(DateDiff(DateInterval.Day, Convert.ToDateTime(fromDate).Date, Convert.ToDateTime(todate).Date))
-
-
-                    Dim days As Double = Floor(DateDiff(DateInterval.Day, Convert.ToDateTime(fromDate), Convert.ToDateTime(todate)) * 24 * 60 * 60 / 3600)
-                    Dim hr As String = (Convert.ToDateTime(todate) - Convert.ToDateTime(fromDate)).ToString()
-                    Dim min As Double = Round(DateDiff(DateInterval.Day, Convert.ToDateTime(fromDate), Convert.ToDateTime(todate)) * 24 * 60 * 60 / 3600 / 24)
+                    Dim hr As String = (todate - fromDate).ToString()
                     Dim roomTypeCalc As String = objApp.GetRoomTypeCalc(dt.Rows(i).Item("bd_code"))
-                    Dim roomday As Decimal = 0.0
                     If roomTypeCalc = "Y" Then
                         If TimeSpan.Parse(hr).Hours <= 12 And TimeSpan.Parse(hr).Minutes <> 0 Then
                             minHour = 0.5
@@ -182,14 +162,14 @@ Partial Class IP_InpatientBillEdit
                         End If
                     End If
                     Dim delimStr As String = "'"
-                    Dim maxroomdiscount As Decimal = 0.0
+                    Dim categoryRent As Decimal = 0.0
                     dtDiscount = objApp.GetCategoryForRoomRentForSummary(ipno, Session("HoCode").ToString(), delimStr & dt.Rows(i).Item("RM_SLNO").ToString & delimStr, dt.Rows(i).Item("RMC_OCCUPBY").ToString, Nothing, Nothing)
 
                     If dtDiscount.Rows.Count > 0 Then
                         For c As Integer = 0 To dtDiscount.Rows.Count - 1
-                            maxroomdiscount += dtDiscount.Rows(c).Item("rdn_amount").ToString()
+                            categoryRent += dtDiscount.Rows(c).Item("rdn_amount").ToString()
                         Next
-                        RoomCalc = maxroomdiscount
+                        RoomCalc = categoryRent
                     End If
                     roomRentAmt = CDec(amount.ToString.Trim)
                     If RoomCalc = "" Then
@@ -253,9 +233,9 @@ Partial Class IP_InpatientBillEdit
                                 End If
                                 TotGrandTax = FormatNumber((InTaxableAmt * Taxper / 100), decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                 If hidTaxenabled.Value = "V" Then
-                                    TotGrandTax = System.Math.Round(TotGrandTax, Convert.ToInt32(decimalcount)) 'Round Off
+                                    TotGrandTax = System.Math.Round(TotGrandTax, decimalcount) 'Round Off
                                 Else
-                                    TotGrandTax = System.Math.Round(TotGrandTax, Convert.ToInt32(decimalcount)) 'Round Off
+                                    TotGrandTax = System.Math.Round(TotGrandTax, decimalcount) 'Round Off
                                     Dim taxstr As String = FormatNumber(TotGrandTax, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     Dim pos1 As Integer = InStr(taxstr, ".")
                                     If pos1 > 0 Then
@@ -273,7 +253,6 @@ Partial Class IP_InpatientBillEdit
                                 TotGrandTax = 0
                             End If
 
-                            tocount = tocount + TotGrandTax
                             istax = istax + TotGrandTax
                             discount = discount + DiscAmt
                         Next
@@ -335,9 +314,7 @@ Partial Class IP_InpatientBillEdit
     End Sub
     Private Function GetRoomRentCalc(ByVal ipno As String, ByVal rmslno As String, ByVal occupby As String) As String
         Try
-            Dim strCalc As String = ""
-            strCalc = objdisbil.GetPatientRommRentAmount(rmslno, occupby, ipno, Session("HoCode").ToString())
-            Return strCalc
+            Return objdisbil.GetPatientRommRentAmount(rmslno, occupby, ipno, Session("HoCode").ToString())
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Throw
@@ -345,9 +322,7 @@ Partial Class IP_InpatientBillEdit
     End Function
     Private Function GetRoomDaysCalc(ByVal ipno As String, ByVal rmslno As String, ByVal occupby As String) As String
         Try
-            Dim strCalc As String = ""
-            strCalc = objdisbil.GetPatientRommRentDays(rmslno, occupby, ipno, Session("HoCode").ToString())
-            Return strCalc
+            Return objdisbil.GetPatientRommRentDays(rmslno, occupby, ipno, Session("HoCode").ToString())
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Throw

@@ -17,42 +17,27 @@ Partial Class IP_InpatientBillEdit
         roomUpdateflag = 1
 
         Try
-            Dim ItemRoomRent As Decimal
-            Dim lblTotalNet As String
-            Dim totRoomRent As String
-            Dim roomRate As String
-            Dim dt As DataTable
             Dim rmrate As String
             Dim rcCode As String
             Dim Occupby As String
-            Dim decNetAmount As Decimal
-            Dim decDiscAmount As Decimal
+            Dim roomRate As Decimal
             Dim flag As Integer
             Dim rmslno As String
             Dim rentNetamount As Decimal
-            Dim rentDiscount As Decimal
             Dim oRoomRentDetl As RoomRentdetlDto
             Dim RoomRentDetlList As List(Of RoomRentdetlDto)
-            Dim result As Boolean
             Dim dAmount As Object
             Dim dDisPer As Object
             Dim i As Integer
-            Dim tmpRoomDiscountAmount As Double
+            Dim roomGrossAmount As Double
             Dim rtCode As String
-            ItemRoomRent = 0
-            lblTotalNet = ""
-            totRoomRent = ""
-            dt = New DataTable
-            roomRate = ""
             rmrate = ""
             rcCode = ""
             Occupby = ""
-            decNetAmount = 0
-            decDiscAmount = 0
+            roomRate = 0
             RoomRentDetlList = New List(Of RoomRentdetlDto)
             flag = 0
             rentNetamount = 0
-            rentDiscount = 0
             With rptRoomRentDetl
                 For i = 0 To rptRoomRentDetl.Items.Count - 1
 
@@ -91,9 +76,9 @@ Partial Class IP_InpatientBillEdit
                     End If
 
                     rmrate = rmrate.Replace(",", "")
-                    oRoomRentDetl.occupBy = Occupby
+                    oRoomRentDetl.rmcoccupby = Occupby
                     oRoomRentDetl.rmslno = rmslno
-                    oRoomRentDetl.pcode = hfCategory.Value
+                    oRoomRentDetl.pccode = hfCategory.Value
                     oRoomRentDetl.ipno = hidipno.Value
                     oRoomRentDetl.rdnamount = rmrate.Replace(",", "")
 
@@ -106,23 +91,21 @@ Partial Class IP_InpatientBillEdit
                     End If
                     oRoomRentDetl.coperc = txtCoperc.Text
                     oRoomRentDetl.rtcode = rtCode
-                    decNetAmount += Val(rmrate)
-                    ItemRoomRent = ItemRoomRent + Convert.ToDouble(Val(hfDays.Value) * Val(rmrate))
-
-                    tmpRoomDiscountAmount = Convert.ToDouble(Val(hfDays.Value)) * Convert.ToDouble(Val(rmrate))
+                    roomRate += Val(rmrate)
+                    roomGrossAmount = Val(hfDays.Value) * Val(rmrate)
 
                     If hidFrom.Value = "DAC" And (Val(hfDetIndex.Value) - 1 = i) And (Val(hfDetIndex.Value) > 0) Then
 
-                        dDisPer = If(tmpRoomDiscountAmount = 0, 0, (Val(dAmount) * 100) / tmpRoomDiscountAmount)
+                        dDisPer = If(roomGrossAmount = 0, 0, (Val(dAmount) * 100) / roomGrossAmount)
                     Else
 
-                        dAmount = (tmpRoomDiscountAmount * Val(dDisPer)) / 100
+                        dAmount = (roomGrossAmount * Val(dDisPer)) / 100
                     End If
 
 
                     oRoomRentDetl.discountperc = FormatNumber(dDisPer, 2, TriState.UseDefault, TriState.UseDefault, TriState.False)
 
-                    rentDiscount += (tmpRoomDiscountAmount - dAmount)
+                    rentNetamount += (roomGrossAmount - dAmount)
                     RoomRentDetlList.Add(oRoomRentDetl)
                     flag = 1
                 Next
@@ -135,8 +118,8 @@ Partial Class IP_InpatientBillEdit
                 Dim itemNetTotal As Decimal = 0
                 Dim itemDiscountTotal As Decimal = 0
                 If rptPtRoomSearch.Items.Count > 0 Then
-                    CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("lblRent"), TextBox).Text = FormatNumber(decNetAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                    CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("txtTotalNet"), TextBox).Text = FormatNumber(rentDiscount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                    CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("lblRent"), TextBox).Text = FormatNumber(roomRate, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                    CType(rptPtRoomSearch.Items(Convert.ToInt32(hfIndex.Value)).FindControl("txtTotalNet"), TextBox).Text = FormatNumber(rentNetamount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                     For j As Integer = 0 To rptPtRoomSearch.Items.Count - 1
                         itemNetTotal += Convert.ToDouble(CType(rptPtRoomSearch.Items(j).FindControl("txtTotalNet"), TextBox).Text)
                         itemDiscountTotal += Convert.ToDouble(CType(rptPtRoomSearch.Items(j).FindControl("txtDiscount"), TextBox).Text)
@@ -145,7 +128,7 @@ Partial Class IP_InpatientBillEdit
                 CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblnetItem"), Label).Text = FormatNumber(itemNetTotal, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                 CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("lblTotDiscount"), Label).Text = FormatNumber(itemDiscountTotal, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                 If flag = 1 Then
-                    result = objdisbil.UpdateRoomRentDetl(RoomRentDetlList, "R")
+                    objdisbil.UpdateRoomRentDetl(RoomRentDetlList, "R")
                 End If
 
                 TaxSettingCalculation()
@@ -282,8 +265,6 @@ Partial Class IP_InpatientBillEdit
             Dim TotNetAmmount As Decimal
             Dim TotDscount As Decimal
             Dim TotPatPay As Decimal
-            Dim purchaseCode As String
-            Dim nonInsured As String
             Dim rptcri As Integer
             Dim totCrAmount As Decimal
             Dim totPkgAmount As Decimal
@@ -300,8 +281,6 @@ Partial Class IP_InpatientBillEdit
             totPatCopayPer = 0
             patientPayable = 0
             For rptcri = 0 To rptcrdetails.Items.Count - 1
-                purchaseCode = CType(rptcrdetails.Items(rptcri).FindControl("tblPRCD"), HtmlInputText).Value
-                nonInsured = CType(rptcrdetails.Items(rptcri).FindControl("hfNonInsured"), HtmlInputHidden).Value
                 TotGross = Math.Round(TotGross + Convert.ToDecimal(CType(rptcrdetails.Items(rptcri).FindControl("tblGRAMNT"), HtmlInputText).Value), decimalcount)
                 TotNetAmmount = Math.Round(TotNetAmmount + Convert.ToDecimal(CType(rptcrdetails.Items(rptcri).FindControl("tblNETAMT"), HtmlInputText).Value), decimalcount)
                 TotDscount = Math.Round(TotDscount + Convert.ToDecimal(CType(rptcrdetails.Items(rptcri).FindControl("tblDISc"), HtmlInputText).Value), decimalcount)
@@ -323,11 +302,7 @@ Partial Class IP_InpatientBillEdit
                 If hidAdvanceSlno.Value <> "" Then
                     Dim advanceArray() As String = hidAdvanceSlno.Value.Split(",")
                     If advanceArray.Contains(debid) = False Then
-                        Dim cricFlag As String = "1"
-
-                        If cricFlag = "1" Then
-                            totDebitAmt = totDebitAmt + Val(CType(rptAdvance.Items(rptCricAdvanceInfo).FindControl("hidadvamnt"), HtmlInputHidden).Value)
-                        End If
+                        totDebitAmt = totDebitAmt + Val(CType(rptAdvance.Items(rptCricAdvanceInfo).FindControl("hidadvamnt"), HtmlInputHidden).Value)
                     End If
                 Else
                     totDebitAmt = totDebitAmt + Val(CType(rptAdvance.Items(rptCricAdvanceInfo).FindControl("hidadvamnt"), HtmlInputHidden).Value)

@@ -28,25 +28,15 @@ Partial Class IP_InpatientBillEdit
     Private Sub GetRoomRentDetailsView(ByVal ipno As String)
 
         Try
-            Dim tblSearchOutput As New DataTable
-            Dim tblCategory As New DataTable
-            Dim tblRoomRent As New DataTable
             Dim remain As New DataTable
             Dim objapproxBll As New ApproximateBLL
             Dim occupdate As DateTime
             Dim disdate As DateTime
             Dim TaxNeeded As String
-            Dim TotalGrossAmount As Decimal = 0
             Dim occupDateTime As New DateTime
             Dim rltdate As New DateTime
             Dim dtparamMinHrs As New DataTable
-            Dim dtParameters As New DataTable
-            Dim IsHalfdayRentApplicable As String = "N"
-            Dim IsRoomExludedHalfday As String = "N"
-            Dim IsminstaysforHD As String = "N"
-            Dim Isministays As String = "N"
-            Dim netamt As Decimal = 0.0
-            Dim TotalCoAmount As Decimal = 0.0
+            Dim halfdayflag As String = "N"
             Dim objdischargeBll As New IpDischargeBillBLL
             Dim GraceHr As String = "0"
             Dim grossitem As Decimal = 0.0
@@ -57,13 +47,9 @@ Partial Class IP_InpatientBillEdit
 
             dtparamMinHrs = objapproxBll.GetIPParamDetails(Session("HoCode").ToString())
             If dtparamMinHrs.Rows.Count > 0 Then
-                ' Only the first parameter row is read. DB nulls default to half-day rent "Y",
-                ' room excluded "N", half-day minimum "0" hours, full-day minimum "2" hours and
-                ' grace "2" hours.
-                IsHalfdayRentApplicable = IIf(IsDBNull(dtparamMinHrs.Rows(0).Item("ipc_nextdayrent_inapprox")) = True, "Y", dtparamMinHrs.Rows(0).Item("ipc_nextdayrent_inapprox"))
-                IsRoomExludedHalfday = IIf(IsDBNull(dtparamMinHrs.Rows(0).Item("IPC_HALFDAYROOMRENT")) = True, "N", dtparamMinHrs.Rows(0).Item("IPC_HALFDAYROOMRENT"))
-                IsminstaysforHD = IIf(IsDBNull(dtparamMinHrs.Rows(0).Item("IPN_MINHRFORHALFDAYRENT")) = True, "0", dtparamMinHrs.Rows(0).Item("IPN_MINHRFORHALFDAYRENT"))
-                Isministays = IIf(IsDBNull(dtparamMinHrs.Rows(0).Item("IPN_MINHRFORFULLDAYRENT")) = True, "2", dtparamMinHrs.Rows(0).Item("IPN_MINHRFORFULLDAYRENT"))
+                ' Only the first parameter row is read. DB nulls default to half-day room rent "N"
+                ' and grace "2" hours.
+                halfdayflag = IIf(IsDBNull(dtparamMinHrs.Rows(0).Item("IPC_HALFDAYROOMRENT")) = True, "N", dtparamMinHrs.Rows(0).Item("IPC_HALFDAYROOMRENT"))
                 GraceHr = IIf(IsDBNull(dtparamMinHrs.Rows(0).Item("IPN_GRACEHOUR")) = True, "2", dtparamMinHrs.Rows(0).Item("IPN_GRACEHOUR"))
             End If
 
@@ -114,18 +100,13 @@ Partial Class IP_InpatientBillEdit
                 dr("CategoryCode") = RoomRentDT.Rows(i).Item("PC_CODE").ToString()
                 dr("DiscountPerc") = RoomRentDT.Rows(i).Item("RDN_DISCOUNTPER").ToString()
                 TaxNeeded = RoomRentDT.Rows(i).Item("Rmc_Taxneeded").ToString()
-                Dim loop_dt As New DataTable
                 Dim loop_Patient As New DataTable
-                loop_dt = objapproxBll.GetCategoryForRoomRentAmount(hidipno.Value, Session("HoCode").ToString(), RoomRentDT.Rows(i).Item("RM_SLNO").ToString(), RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString())
-                If loop_dt.Rows.Count > 0 Then
-                    TotalGrossAmount = TotalGrossAmount + IIf(IsDBNull(loop_dt.Rows(0).Item("rdn_amount1")) = True, "0.00", loop_dt.Rows(0).Item("rdn_amount1").ToString())
-                End If
-                Dim RoomDays As String = GetRoomRentCalc(hidipno.Value.Trim(), RoomRentDT.Rows(i).Item("RM_SLNO").ToString(), RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString())
-                Dim TodayDate As String = "0"
+                Dim RoomRent As String = GetRoomRentCalc(hidipno.Value.Trim(), RoomRentDT.Rows(i).Item("RM_SLNO").ToString(), RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString())
+                Dim totRoomDays As String = "0"
                 If hfDays.Value <> "" Then
-                    TodayDate = Val(hfDays.Value)
+                    totRoomDays = Val(hfDays.Value)
                 Else
-                    TodayDate = GetRoomDaysCalc(hidipno.Value.Trim(), RoomRentDT.Rows(i).Item("RM_SLNO").ToString(), RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString())
+                    totRoomDays = GetRoomDaysCalc(hidipno.Value.Trim(), RoomRentDT.Rows(i).Item("RM_SLNO").ToString(), RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString())
                 End If
                 loop_Patient = objapproxBll.GetPatientRommRentDetail(RoomRentDT.Rows(i).Item("rm_slno"), RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString(), hidipno.Value.Trim(), Session("HoCode").ToString, occupDateTime, DateTime.MinValue)
                 If loop_Patient.Rows.Count > 0 Then
@@ -142,12 +123,12 @@ Partial Class IP_InpatientBillEdit
                         End If
 
                     End If
-                    Dim Getrent As String = objapproxBll.GetRoomRentBaseHr.ToString()
+                    Dim RoomBaseHr As String = objapproxBll.GetRoomRentBaseHr.ToString()
 
                     ' The half-day flag comes from the bed. The grace-hour extra day applies only
                     ' when it is "N".
                     Dim HalfDay As String = objdischargeBll.GetIsHalfDayFromBed(RoomRentDT.Rows(i).Item("BD_CODE").ToString()).ToString()
-                    If IsRoomExludedHalfday = "N" Then
+                    If halfdayflag = "N" Then
                         If loop_Patient.Rows(0).Item("RMC_RELESETYPE").ToString() = "D" And RoomRentDT.Rows(i).Item("RMC_OCCUPBY").ToString() = "P" And HalfDay = "N" Then
                             If occupDateTime.Date <> rltdate.Date Then
                                 If occupDateTime.TimeOfDay < rltdate.TimeOfDay Then
@@ -160,58 +141,49 @@ Partial Class IP_InpatientBillEdit
                                     ' 13, so one day is added; released 11:50 gives 12 < 11, so
                                     ' none is added.
                                     If occupDateTime.AddHours(GraceHr).TimeOfDay.Hours < rltdate.TimeOfDay.Hours Then
-                                        TodayDate = Convert.ToDecimal(TodayDate) + 1
+                                        totRoomDays = Convert.ToDecimal(totRoomDays) + 1
                                     End If
                                 End If
                             End If
                         End If
                     End If
-                    If hfDays.Value <> "" Then TodayDate = Val(hfDays.Value)
+                    If hfDays.Value <> "" Then totRoomDays = Val(hfDays.Value)
                     ' Admission and discharge on the same date, with release type "D" and a base
                     ' rent hour of 0, bill one day when the days value is 0.
-                    If TodayDate = 0 And occupdate.Date = disdate.Date And loop_Patient.Rows(0).Item("RMC_RELESETYPE").ToString() = "D" And Convert.ToDouble(Getrent) = 0 Then
-                        TodayDate = 1
+                    If totRoomDays = 0 And occupdate.Date = disdate.Date And loop_Patient.Rows(0).Item("RMC_RELESETYPE").ToString() = "D" And Convert.ToDouble(RoomBaseHr) = 0 Then
+                        totRoomDays = 1
                     End If
                 End If
-                Dim days As Decimal
-                ' Counts the date boundaries crossed and ignores the time of day: 23:00 to 01:00
-                ' the next day gives 1.
-                days = Math.Floor((DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime).Date, Convert.ToDateTime(rltdate).Date)))
-                Dim DayInHrs As Double
-                DayInHrs = Math.Floor((DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime), Convert.ToDateTime(rltdate)) * 24 * 60 * 60) / 3600)
                 Dim duedays As String
-                duedays = (Convert.ToDateTime(rltdate) - Convert.ToDateTime(occupDateTime)).ToString()
-                Dim hours As Double
-                hours = Math.Round((DateDiff(DateInterval.Day, Convert.ToDateTime(occupDateTime), Convert.ToDateTime(rltdate)) * 24 * 60 * 60) / 3600 / 24)
+                duedays = (rltdate - occupDateTime).ToString()
                 Dim CalcRoom As String
                 CalcRoom = objapproxBll.GetRoomTypeCalc(RoomRentDT.Rows(i).Item("bd_code"))
-                Dim IPmins As Decimal = 0
                 If CalcRoom = "Y" Then
-                    If (TimeSpan.Parse(CStr(duedays)).Hours <= 12) And Not TimeSpan.Parse(CStr(duedays)).Minutes = 0 Then
+                    If (TimeSpan.Parse(duedays).Hours <= 12) And Not TimeSpan.Parse(duedays).Minutes = 0 Then
                         Dim subdays As Double = 0.5
-                        TodayDate = System.Convert.ToDouble(TodayDate) + subdays
+                        totRoomDays = System.Convert.ToDouble(totRoomDays) + subdays
                     End If
                 End If
-                ' When the excluded-half-day flag is "Y", a count of zero or less gets 0.5 added,
-                ' so such a stay still bills half a day.
-                If IsRoomExludedHalfday = "Y" And (Convert.ToDouble(TodayDate) <= 0) Then
-                    TodayDate = System.Convert.ToDouble(TodayDate) + 0.5
+                ' When half-day room rent is on ("Y"), a count of zero or less gets 0.5 added, so
+                ' such a stay still bills half a day.
+                If halfdayflag = "Y" And (Convert.ToDouble(totRoomDays) <= 0) Then
+                    totRoomDays = System.Convert.ToDouble(totRoomDays) + 0.5
                 End If
                 dr("RentAmt") = FormatNumber(Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_AMOUNT").ToString()), decimalcount, , , TriState.False)
                 ' A manually entered day count in hfDays overrides every computed value for both
                 ' the Days column and the amounts.
                 If hfDays.Value <> "" Then
                     dr("Days") = Val(hfDays.Value)
-                    TodayDate = Val(hfDays.Value)
+                    totRoomDays = Val(hfDays.Value)
                 Else
-                    dr("Days") = TodayDate
+                    dr("Days") = totRoomDays
                 End If
-                dr("Grossamnt") = FormatNumber(Convert.ToDouble(TodayDate) * Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_AMOUNT").ToString()), decimalcount, , , TriState.False)
+                dr("Grossamnt") = FormatNumber(Convert.ToDouble(totRoomDays) * Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_AMOUNT").ToString()), decimalcount, , , TriState.False)
                 dr("DiscountPerc") = RoomRentDT.Rows(i).Item("RDN_DISCOUNTPER").ToString()
 
                 ' Discount is days × rent × percent / 100. Example: 3 days × 1500 at 10% = 450, so
                 ' net = 4500 − 450 = 4050.
-                dr("discount") = FormatNumber(((Convert.ToDouble(TodayDate) * Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_AMOUNT").ToString()) * Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_DISCOUNTPER").ToString())) / 100), decimalcount, , , TriState.False)
+                dr("discount") = FormatNumber(((Convert.ToDouble(totRoomDays) * Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_AMOUNT").ToString()) * Convert.ToDouble(RoomRentDT.Rows(i).Item("RDN_DISCOUNTPER").ToString())) / 100), decimalcount, , , TriState.False)
                 dr("netamnt") = FormatNumber(System.Convert.ToDouble(dr("Grossamnt")) - System.Convert.ToDouble(dr("discount")), decimalcount, , , TriState.False)
                 dr("CoPerc") = IIf(IsDBNull(RoomRentDT.Rows(i).Item("IP_COPAYMENTOER")) = True, "0.00", RoomRentDT.Rows(i).Item("IP_COPAYMENTOER"))
                 Dim copayRate = IIf(IsDBNull(RoomRentDT.Rows(i).Item("IP_COPAYMENTOER")) = True, "0.00", RoomRentDT.Rows(i).Item("IP_COPAYMENTOER"))
@@ -231,8 +203,6 @@ Partial Class IP_InpatientBillEdit
                 End If
                 If RoomRentDT.Rows(i).Item("RPC_SCHEME").ToString() = "N" Then
                     dr("Insured") = "N"
-                    netamt = System.Convert.ToDecimal(dr("netamnt"))
-                    TotalCoAmount = TotalCoAmount + netamt
                 Else
                     dr("Insured") = "Y"
                 End If
@@ -249,8 +219,6 @@ Partial Class IP_InpatientBillEdit
                     Else
                         calamt = System.Convert.ToDouble(dr("Grossamnt"))
                     End If
-                    Dim Copaytax As Double
-                    Dim copayOut As Double
                     Dim DtSlab As New DataTable
                     ' The slab lookup replaces the tax code and percent only when slab tax is on,
                     ' the room is not a type-calculated room, and the room needs tax. The first
@@ -259,22 +227,14 @@ Partial Class IP_InpatientBillEdit
                         DtSlab = objdisbil.GetSlabDetails(dr("RentAmt"))
                         If DtSlab.Rows.Count > 0 Then
                             Dim Txcode As String = IIf(IsDBNull(DtSlab.Rows(0).Item("Rsc_Txcode")) = True, "", DtSlab.Rows(0).Item("Rsc_Txcode"))
-                            Dim salper As String = IIf(IsDBNull(DtSlab.Rows(0).Item("Rsn_Taxsplitper")) = True, "", DtSlab.Rows(0).Item("Rsn_Taxsplitper"))
-                            Dim salamt As String = IIf(IsDBNull(DtSlab.Rows(0).Item("Txn_Salper")) = True, "", DtSlab.Rows(0).Item("Txn_Salper"))
+                            Dim Taxper As String = IIf(IsDBNull(DtSlab.Rows(0).Item("Txn_Salper")) = True, "", DtSlab.Rows(0).Item("Txn_Salper"))
                             rmc_taxcode = Txcode
-                            rmc_taxper = salamt
+                            rmc_taxper = Taxper
                         End If
                     End If
 
                     ' Example: net 4050 at 12% gives tax 486.00 with two decimals.
                     Itemtaxamt = FormatNumber((calamt * rmc_taxper) / 100, decimalcount, , , TriState.False)
-                    If RoomRentDT.Rows(i).Item("RPC_SCHEME").ToString() = "Y" Then
-                        copayOut = FormatNumber(((Itemtaxamt * Convert.ToDouble(copayRate)) / 100), decimalcount, , , TriState.False)
-                        Copaytax = FormatNumber((Itemtaxamt - copayOut), decimalcount, , , TriState.False)
-                    Else
-                        copayOut = FormatNumber(Itemtaxamt, decimalcount, , , TriState.False)
-                        Copaytax = 0.0
-                    End If
 
                     dr("Taxcode") = rmc_taxcode
                     dr("Taxper") = FormatNumber(rmc_taxper, 2)

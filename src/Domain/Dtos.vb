@@ -53,25 +53,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Property discountperc As String
         Public Property ipno As String
         Public Property mhcode As String
-        ''' <summary>The occupant code under the name btnRoomRent_ServerClick sets; it is rmcoccupby.</summary>
-        Public Property occupBy As String
-            Get
-                Return rmcoccupby
-            End Get
-            Set(value As String)
-                rmcoccupby = value
-            End Set
-        End Property
         Public Property pccode As String
-        ''' <summary>The charge category under the name btnRoomRent_ServerClick sets; it is pccode.</summary>
-        Public Property pcode As String
-            Get
-                Return pccode
-            End Get
-            Set(value As String)
-                pccode = value
-            End Set
-        End Property
         Public Property rccode As String
         Public Property rdnamount As String
         Public Property rmcoccupby As String
