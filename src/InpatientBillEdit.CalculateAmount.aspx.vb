@@ -71,7 +71,6 @@ Partial Class IP_InpatientBillEdit
                 CType(item.FindControl("lblGross"), Label).Text = FormatNumber(Convert.ToDecimal(pbillDT.Compute("sum(Bmn_Gramt)", "")), decimalcount, , , False)
                 CType(item.FindControl("lblDiscount"), Label).Text = FormatNumber(Convert.ToDecimal(pbillDT.Compute("sum(BMN_DISAMT)", "")), decimalcount, , , False)
 
-                item = Nothing
             End If
 
             Dim I2 As Integer
@@ -131,10 +130,10 @@ Partial Class IP_InpatientBillEdit
             ' This is shown as the insured amount.
             total = totmainCREAMNT - totmainCREAMNTTAX
 
-            Dim totnonincess1 As Decimal
+            Dim finalnoninscess As Decimal
 
 
-            totnonincess1 = totnoninscess - Noninscessret
+            finalnoninscess = totnoninscess - Noninscessret
             ' This reads back the rounded repeater sum just stored in the hidden field, not the
             ' tax columns of pbillDT.
             Dim finalinstax As Decimal = Val(MainTOTCREAMNTTAX.Value)
@@ -144,24 +143,24 @@ Partial Class IP_InpatientBillEdit
             finalinscess = totinscess - inscessret
             hidfinalinscess.Value = finalinscess
             hidfinalinstax.Value = finalinstax
-            hidfinalnoninscess.Value = totnonincess1
+            hidfinalnoninscess.Value = finalnoninscess
             hidfinalnoninstax.Value = finalnoninstax
             ' Cash puts all VAT and cess on the patient side. Credit with no insurance and no
-            ' sponsor puts it all on the credit side. Mixed shows zero on both sides. With
+            ' sponsor puts it all on the credit side. Complimentary shows zero on both sides. With
             ' insurance or a sponsor, the non-insured part goes to the patient and the insured
             ' part to credit. Credit with an insurance number reaches this last case.
             If cmbtype.SelectedValue = "C" Then
                 ' Digit grouping is off, so Val can read the figure back; Val stops at a comma.
-                txtvatcess.Value = FormatNumber(totnonincess1 + finalnoninstax + finalinscess + finalinstax, decimalcount, , , False)
+                txtvatcess.Value = FormatNumber(finalnoninscess + finalnoninstax + finalinscess + finalinstax, decimalcount, , , False)
                 txtvatcess2.Value = FormatNumber(0, decimalcount)
             ElseIf cmbtype.SelectedValue = "R" And hidinslno.Value = "" And hidsccode.Value = "" Then
-                txtvatcess2.Value = FormatNumber(totnonincess1 + finalnoninstax + finalinscess + finalinstax, decimalcount, , , False)
+                txtvatcess2.Value = FormatNumber(finalnoninscess + finalnoninstax + finalinscess + finalinstax, decimalcount, , , False)
                 txtvatcess.Value = FormatNumber(0, decimalcount)
             ElseIf cmbtype.SelectedValue = "M" Then
                 txtvatcess.Value = FormatNumber(0, decimalcount)
                 txtvatcess2.Value = FormatNumber(0, decimalcount)
             ElseIf hidinslno.Value <> "" Or hidsccode.Value <> "" Then
-                txtvatcess.Value = FormatNumber(totnonincess1 + finalnoninstax, decimalcount, , , False)
+                txtvatcess.Value = FormatNumber(finalnoninscess + finalnoninstax, decimalcount, , , False)
                 txtvatcess2.Value = FormatNumber(finalinscess + finalinstax, decimalcount, , , False)
             End If
             txtnetamount.Value = totmainNETAMT
@@ -205,12 +204,12 @@ Partial Class IP_InpatientBillEdit
                 txtptpay.Value = Val(txtnoninsured.Value) + Val(txtcopaymnt.Value) + Val(txtvatcess.Value) - Val(hidAdvance.Value)
                 hidptpay.Value = Val(txtnoninsured.Value) + Val(txtcopaymnt.Value) + Val(txtvatcess.Value) - Val(hidAdvance.Value)
                 txtcradv.Value = FormatNumber(0, decimalcount)
-            ElseIf cmbtype.SelectedValue = "M" Then 'mixed
+            ElseIf cmbtype.SelectedValue = "M" Then 'complimentary
 
                 txtnoninsured.Value = FormatNumber(0, decimalcount)
                 txtcopaymnt.Value = FormatNumber(0, decimalcount)
-                ' VAT and cess are zero in mixed mode, so patient pay is minus the advance. For
-                ' example, an advance of 200 gives -200.
+                ' VAT and cess are zero for a complimentary bill, so patient pay is minus the advance.
+                ' For example, an advance of 200 gives -200.
                 txtptpay.Value = Val(txtnoninsured.Value) + Val(txtcopaymnt.Value) + Val(txtvatcess.Value) - Val(hidAdvance.Value)
                 hidptpay.Value = Val(txtnoninsured.Value) + Val(txtcopaymnt.Value) + Val(txtvatcess.Value) - Val(hidAdvance.Value)
                 txtinsured.Value = FormatNumber(0, decimalcount)
@@ -242,7 +241,7 @@ Partial Class IP_InpatientBillEdit
 
             ' This runs after the pay figures so they use the per-type split above. From here the
             ' field always shows the full VAT and cess, whatever the bill type.
-            txtvatcess.Value = FormatNumber(totnonincess1 + finalnoninstax + finalinscess + finalinstax, decimalcount, , , False)
+            txtvatcess.Value = FormatNumber(finalnoninscess + finalnoninstax + finalinscess + finalinstax, decimalcount, , , False)
             If cmbtype.SelectedValue = "C" Then
                 btnatc.Visible = False
 

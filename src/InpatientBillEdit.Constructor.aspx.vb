@@ -37,11 +37,9 @@ Partial Class IP_InpatientBillEdit
         ipadvanceDT = New DataTable()
         firstdt = New DataTable()
         dt = New DataTable()
-        Newdt = New DataTable()
         LabDt = New DataTable()
         DmcSlNo = ""
         disbillDto = New DischargebillDto()
-        disbilldetlDto = New DischargebilldetlDto()
         ' Reset to zero on every request; it never carries over from a previous postback.
         roomUpdateflag = 0
     End Sub

@@ -20,7 +20,6 @@ Partial Public Class IP_InpatientBillEdit
             _genFun.RunScript(Me, "$('#divinsurance').css('display','none');", False)
             _genFun.RunScript(Me, "$('#divscheme,#divCoveredAll').css('display','none');", False)
             _genFun.RunScript(Me, "$('#divchangeroom').css('display','none');", False)
-            Dim dabl As New IpDischargeBillBLL
 
             ' Every lookup below is keyed on this admission number, so it must be set before any
             ' of them run.
@@ -32,11 +31,9 @@ Partial Public Class IP_InpatientBillEdit
                 lblcancel.Style.Add("display", "none")
             End If
             btnatc.Disabled = True
-            Dim dtUTD As String
             ' Date.Today carries no time, so the stored value always ends in 12:00:00 AM. The
             ' invariant culture keeps the AM/PM text the same whatever the server culture is.
-            dtUTD = Date.Today.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-            hdUpToDate.Value = dtUTD
+            hdUpToDate.Value = Date.Today.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
             Dim dtPatDetails As DataTable = objdisbil.GET_PATIENTDATA(txtPatientID.Value)
             If dtPatDetails.Rows.Count > 0 Then
                 ' A blank patient type falls back to "M".
@@ -60,7 +57,6 @@ Partial Public Class IP_InpatientBillEdit
             ipadvanceDT = objdisbil.GET_ipadvanceDATA(hidipno.Value, hddmcslnoforprint.Value)
             Dim totAdvance As Decimal = 0.0
             Dim advArr() As String
-            Dim advIndi As String
             If ipadvanceDT.Rows.Count > 0 Then
                 rptAdvance.DataSource = ipadvanceDT
                 rptAdvance.DataBind()
@@ -73,10 +69,7 @@ Partial Public Class IP_InpatientBillEdit
                     If hidAdvanceSlno.Value <> "" Then
                         advArr = hidAdvanceSlno.Value.Split(",")
                         If Not advArr.Contains(AdvSlNo) Then
-                            advIndi = "1"
-                            If advIndi = "1" Then
-                                totAdvance += Val(CType(rptAdvance.Items(q).FindControl("hidadvamnt"), HtmlInputHidden).Value)
-                            End If
+                            totAdvance += Val(CType(rptAdvance.Items(q).FindControl("hidadvamnt"), HtmlInputHidden).Value)
                         Else
                             CType(rptAdvance.Items(q).FindControl("chkAdvance"), HtmlInputCheckBox).Checked = False
                         End If
@@ -118,7 +111,7 @@ Partial Public Class IP_InpatientBillEdit
                 lblSchme.Visible = False
             End If
             ipadmissDT = objdisbil.GET_IPADMISDATA(hidipno.Value, Session("HoCode").ToString)
-            Dim ptdetailsDT As DataTable = dabl.GetSearchData(hddmcslnoforprint.Value)
+            Dim ptdetailsDT As DataTable = objdisbil.GetSearchData(hddmcslnoforprint.Value)
             If ptdetailsDT.Rows.Count > 0 Then
                 ' Only the first row's cancel flag is checked. Every row of this table is a
                 ' category line of the same bill.
@@ -140,8 +133,8 @@ Partial Public Class IP_InpatientBillEdit
             End If
             ' The receipt amount comes back as text. A non-numeric value throws, and the catch at
             ' the end stops the load with the page partly filled.
-            Dim strdeleteIpBill As String = objdisbil.GetReceiptAmount(hddmcslnoforprint.Value, Session("HoCode").ToString)
-            If Convert.ToDouble(strdeleteIpBill) > 0 Then
+            Dim receiptamt As String = objdisbil.GetReceiptAmount(hddmcslnoforprint.Value, Session("HoCode").ToString)
+            If Convert.ToDouble(receiptamt) > 0 Then
                 DisableButton()
                 _genFun.RunScript(Me, "ShowError('Warning','Cannot Modify.Already payment made');", False)
             End If

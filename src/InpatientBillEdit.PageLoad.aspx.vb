@@ -16,7 +16,6 @@ Partial Public Class IP_InpatientBillEdit
         ' This is reset on every request, postbacks included. The invariant culture keeps the
         ' slashes, whereas the three dates below use the current culture's date separator.
         Me.txtcaldate.Value = System.DateTime.Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
-        Dim profile1 As HospitalDto = New HospitalDto()
         Dim itemList As HospitalDto = New HospitalDto()
         Dim itemCol As HospitalBLL = New HospitalBLL
         Dim criteria = New Criteria
@@ -25,8 +24,7 @@ Partial Public Class IP_InpatientBillEdit
         ' line throws. The Decimal is narrowed into an Integer, so a fractional setting is
         ' rounded.
         decimalcount = Convert.ToDecimal(itemList.HospitalDecimal)
-        Dim dtTaxSettings As DataTable = New DataTable
-        dtTaxSettings = itemCol.GetTaxSettings(Session("HoCode"))
+        Dim dtTaxSettings As DataTable = itemCol.GetTaxSettings(Session("HoCode"))
         If (Not IsNothing(dtTaxSettings) AndAlso dtTaxSettings.Rows.Count > 0) Then
             ' A DBNull setting becomes "N", which hides the tax totals further down. If there is
             ' no settings row, the field keeps whatever value it already had.
@@ -63,7 +61,6 @@ Partial Public Class IP_InpatientBillEdit
             If dtstaffcreditcustomer.Rows.Count > 0 Then
                 hdnopcpayroll.Value = dtstaffcreditcustomer.Rows(0)("OPC_PAYROLL").ToString()
             End If
-            dtscheme = New DataTable
             dtscheme = objdisbil.GetScheme()
             cmbscheme.DataSource = dtscheme
             cmbscheme.DataTextField = dtscheme.Columns("SCHEMENAME").ToString()
@@ -72,7 +69,6 @@ Partial Public Class IP_InpatientBillEdit
             ' The scheme uses an empty string for "none", while the customer list below uses "0".
             ' Code reading either list must test its own sentinel.
             cmbscheme.Items.Insert(0, New ListItem("--No Scheme--", ""))
-            dt = New DataTable
             dt = _ipAdmissionBLL.GetCustomermulti("", Session("HoCode").ToString())
             With cmbclient
                 .DataSource = dt

@@ -95,7 +95,6 @@ Partial Class IP_InpatientBillEdit
 
             cmbclient.Value = 0
 
-            txtcategory.Value = ""
             txtrefdate.Value = ""
             txtbed.Value = ""
             txtrefno.Value = ""

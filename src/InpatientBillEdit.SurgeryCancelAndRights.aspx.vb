@@ -17,8 +17,6 @@ Partial Public Class IP_InpatientBillEdit
             hfsurgerybill.Value = "0.00"
             Dim orderamt As Decimal = 0
             Dim coamt As Decimal = 0
-            Dim coamtwotax As Decimal = 0
-            Dim orderamtwotax As Decimal = 0
             rptSurgery.Visible = True
             Dim calDate As Date
             _genFun.ConvertToDate(txtcaldate.Value, calDate, "dd/MM/yyyy")
@@ -63,26 +61,22 @@ Partial Public Class IP_InpatientBillEdit
                 Next
                 rptSurgery.DataSource = dtsurgerySource
                 rptSurgery.DataBind()
-                Dim rpsur As Repeater
-                rpsur = rptSurgery
-
                 Dim orderamtwot As Decimal = 0
                 Dim ordtaxamountt As Decimal = 0
 
                 If rptSurgery.Items.Count > 0 Then
                     For j As Integer = 0 To rptSurgery.Items.Count - 1
-                        orderamtwot = orderamtwot + Convert.ToDecimal(CType(rpsur.Items(j).FindControl("hdfsurgerybillamt"), HtmlInputHidden).Value)
-                        coamt = coamt + Convert.ToDecimal(CType(rpsur.Items(j).FindControl("hdfCoapymentamt1"), HtmlInputHidden).Value) + Convert.ToDecimal(CType(rpsur.Items(j).FindControl("hdfCoapymentamt2"), HtmlInputHidden).Value)
-                        ordtaxamountt = ordtaxamountt + Convert.ToDecimal(CType(rpsur.Items(j).FindControl("hidSurTax"), HtmlInputHidden).Value)
+                        orderamtwot = orderamtwot + Convert.ToDecimal(CType(rptSurgery.Items(j).FindControl("hdfsurgerybillamt"), HtmlInputHidden).Value)
+                        coamt = coamt + Convert.ToDecimal(CType(rptSurgery.Items(j).FindControl("hdfCoapymentamt1"), HtmlInputHidden).Value) + Convert.ToDecimal(CType(rptSurgery.Items(j).FindControl("hdfCoapymentamt2"), HtmlInputHidden).Value)
+                        ordtaxamountt = ordtaxamountt + Convert.ToDecimal(CType(rptSurgery.Items(j).FindControl("hidSurTax"), HtmlInputHidden).Value)
                     Next
                 End If
                 hfsurgerybill.Value = orderamtwot
                 hfGrossSurgeryamt.Value = orderamtwot - (orderamt + coamt)
                 Dim lblnet As Label = rptSurgery.Controls(rptSurgery.Controls.Count - 1).Controls(0).FindControl("lblnetItem")
                 lblnet.Text = FormatNumber(orderamtwot, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                Dim lblnett As Label = rptSurgery.Controls(rptSurgery.Controls.Count - 1).Controls(0).FindControl("lblTotTax")
-                lblnett.Text = FormatNumber(ordtaxamountt, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                rpsur = Nothing
+                Dim lblTax As Label = rptSurgery.Controls(rptSurgery.Controls.Count - 1).Controls(0).FindControl("lblTotTax")
+                lblTax.Text = FormatNumber(ordtaxamountt, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
             Else
                 rptSurgery.DataSource = Nothing
                 rptSurgery.DataBind()
@@ -96,12 +90,8 @@ Partial Public Class IP_InpatientBillEdit
     Private Sub GetOtherSurgeryDetails(ByVal ipno As String, ByVal srslno As String, ByRef totAmt As Decimal, ByRef taxAmt As Decimal)
         Try
             Dim dtsurgery As New DataTable
-            Dim calDate As Date
-            Dim hoCode, Ptid As String
-            _genFun.ConvertToDate(txtcaldate.Value, calDate, "dd/MM/yyyy")
             If txtPatientID.Value <> "" Then
                 dtsurgery = objdisbil.GetOtherSurgery(ipno, Session("HoCode").ToString, srslno)
-                Ptid = "" : hoCode = ""
 
                 If dtsurgery.Rows.Count > 0 Then
                     For ss As Integer = 0 To dtsurgery.Rows.Count - 1
@@ -119,12 +109,8 @@ Partial Public Class IP_InpatientBillEdit
     Private Sub GetSurgeryProcedureDetails(ByVal ipno As String, ByVal srslno As String, ByRef totAmt As Decimal, ByRef taxAmt As Decimal)
         Try
             Dim dtsurgery As New DataTable
-            Dim calDate As Date
-            Dim hoCode, Ptid As String
-            _genFun.ConvertToDate(txtcaldate.Value, calDate, "dd/MM/yyyy")
             If txtPatientID.Value <> "" Then
                 dtsurgery = objdisbil.GetSurgeryProcedureDetails(ipno, Session("HoCode").ToString, srslno)
-                Ptid = "" : hoCode = ""
                 If dtsurgery.Rows.Count > 0 Then
                     For ss As Integer = 0 To dtsurgery.Rows.Count - 1
                         totAmt = totAmt + Convert.ToDecimal(dtsurgery.Rows(ss)("AMOUNT").ToString)
@@ -149,18 +135,10 @@ Partial Public Class IP_InpatientBillEdit
                 Exit Sub
             End If
 
-            Dim dtDto As New ApplogDto
             Dim objDischargebill As New IpDischargeBillBLL
 
             Dim dtdmcslno As String = hddmcslnoforprint.Value
             Dim resdmcslno As String = ""
-            Dim dtptHistory As New DataTable
-            Dim dalTot, RefAmnt As Decimal
-            dalTot = 0 : dalTot = 0 : RefAmnt = 0
-
-            Dim billno As String = ""
-            billno = txtbillno.Value.Trim
-
             If hddmcslnoforprint.Value <> "" Then
                 resdmcslno = objDischargebill.Bl_BillCancel(dtdmcslno, Session("UserCode").ToString, hfreason.Value, txtPatientID.Value, hidipno.Value, txtbillno.Value, txtnetamount.Value.Trim, hidcucode.Value.Trim, cmbtype.SelectedValue.Trim, "")
             End If
@@ -185,8 +163,6 @@ Partial Public Class IP_InpatientBillEdit
         Try
             Dim menudal As New MenuBLL
             Dim dtRights As New DataTable
-            Dim strhtml As New System.Text.StringBuilder
-            Dim chk As String = ""
 
             dtRights = menudal.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "IP", "S", "")
             hideditrights.Value = "N" : hiddelright.Value = "N" : hidrateeditrights.Value = "N" : hfeditapprovalcode.Value = "N"
@@ -224,27 +200,25 @@ Partial Public Class IP_InpatientBillEdit
 
 #Region "Account Posting"
     Private Function GetFAPostvalidation() As Boolean
-        Dim Leavedayfrom As New DateTime
         Dim buss As New BillingBLL
         Dim dt As New DataTable
-        Dim dtrefund As New DataTable
 
         dt = buss.GetAccountPostDetails(Session("HoCode").ToString)
 
-        Dim advncedate As String = ""
+        Dim lbpflg As String = ""
         Dim lbtDate As String = ""
         Dim opp As String = ""
         Dim oppdate As String = ""
         Dim ipp As String = ""
         Dim ipdate As String = ""
-        Dim rfndate As New DateTime
+        Dim ipPostDate As New DateTime
 
         If dt.Rows.Count > 0 Then
             For i As Integer = 0 To dt.Rows.Count - 1
 
                 If dt.Rows(i)("POC_FLAG").ToString = "LBP" Then
 
-                    advncedate = dt.Rows(i)("POC_FLAG").ToString
+                    lbpflg = dt.Rows(i)("POC_FLAG").ToString
                     lbtDate = dt.Rows(i)("POD_DATE").ToString
 
                 End If
@@ -269,7 +243,7 @@ Partial Public Class IP_InpatientBillEdit
                 _genFun.ConvertToDate(lbtDate, lbtEnddate, "dd/MM/yyyy")
 
 
-                If advncedate = "LBP" And dischardate <= lbtEnddate Then
+                If lbpflg = "LBP" And dischardate <= lbtEnddate Then
                     _genFun.RunScript(Me, "ShowError('Warning','Cannot edit. FA posting already done.');", False)
                     txtPatientID.Focus()
                     Return False
@@ -279,10 +253,10 @@ Partial Public Class IP_InpatientBillEdit
             Dim ppenddate As String = txtdisdate.Value
 
             _genFun.ConvertToDate(ppenddate, dischardate, "dd/MM/yyyy")
-            _genFun.ConvertToDate(ipdate, rfndate, "dd/MM/yyyy")
+            _genFun.ConvertToDate(ipdate, ipPostDate, "dd/MM/yyyy")
 
 
-            If ipp = "IPP" And dischardate <= rfndate Then
+            If ipp = "IPP" And dischardate <= ipPostDate Then
                 _genFun.RunScript(Me, "ShowError('Warning','Cannot edit. FA posting already done.');", False)
                 txtPatientID.Focus()
                 Return False
@@ -291,7 +265,7 @@ Partial Public Class IP_InpatientBillEdit
             _genFun.ConvertToDate(txtdisdate.Value, dischardate, "dd/MM/yyyy")
             _genFun.ConvertToDate(lbtDate, lbtEnddate, "dd/MM/yyyy")
 
-            If advncedate = "LBP" And dischardate <= lbtEnddate Then
+            If lbpflg = "LBP" And dischardate <= lbtEnddate Then
                 _genFun.RunScript(Me, "ShowError('Warning','Cannot edit. FA posting already done.');", False)
                 txtPatientID.Focus()
                 Return False
@@ -307,9 +281,8 @@ Partial Public Class IP_InpatientBillEdit
 
     Private Sub LoadAuthority(ByVal usercode As String)
         Try
-            Dim getopt As New OPAdvanceBLL
-            Dim dtAuthCode As New DataTable
-            dtAuthCode = getopt.GetDiscountAuthority(usercode)
+            Dim advanceBll As New OPAdvanceBLL
+            Dim dtAuthCode As DataTable = advanceBll.GetDiscountAuthority(usercode)
             DdlAuthority.DataSource = dtAuthCode
             DdlAuthority.DataTextField = "DAC_DESC"
             DdlAuthority.DataValueField = "DA_CODE"
@@ -361,8 +334,7 @@ Partial Public Class IP_InpatientBillEdit
             disbillDto.SC_CODE = cmbscheme.Value
             lblscheme.InnerHtml = IIf(cmbscheme.Items(cmbscheme.SelectedIndex).Text <> "--No Scheme--", cmbscheme.Items(cmbscheme.SelectedIndex).Text, "")
             lblSchme.Visible = True
-            Dim chkschemeused As String = ""
-            chkschemeused = objdisbil.GetProcedureScheme(hidipno.Value, txtPatientID.Value, Session("HoCode").ToString, disbillDto.SC_CODE, "", "IPBILLEDIT")
+            Dim chkschemeused As String = objdisbil.GetProcedureScheme(hidipno.Value, txtPatientID.Value, Session("HoCode").ToString, disbillDto.SC_CODE, "", "IPBILLEDIT")
 
             If chkschemeused <> "" Then
                 _genFun.RunScript(Me, "ShowError('Info','Scheme changed');", False)

@@ -247,14 +247,12 @@ Partial Public Class IP_InpatientBillEdit
     ''' </summary>
     Public Shared decimalcount As Integer
     Dim dt As DataTable
-    Dim Newdt As DataTable
     Dim LabDt As DataTable
     ''' <summary>
     ''' Starts as Nothing, not an empty string, on every request until code assigns it.
     ''' </summary>
     Dim DmcSlNo As String
     Dim disbillDto As DischargebillDto
-    Dim disbilldetlDto As DischargebilldetlDto
     ''' <summary>
     ''' Starts at 0 on every request and does not keep a value from an earlier postback.
     ''' </summary>

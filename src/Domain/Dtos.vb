@@ -19,10 +19,6 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Property SC_CODE As String
     End Class
 
-    ''' <summary>A discharge bill line; the page only holds one.</summary>
-    Public Class DischargebilldetlDto
-    End Class
-
     ''' <summary>Audit entry passed along with a saved edit.</summary>
     Public Class ApplogDto
     End Class
