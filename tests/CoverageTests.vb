@@ -1,7 +1,7 @@
 Imports System.Net.Http
 Imports System.Text
 
-''' <summary>J9: changing the scheme; J10: covering all procedures.</summary>
+''' <summary>Changing the scheme and covering all procedures.</summary>
 Public Class CoverageTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>J3, J14, J15: a saved discharge bill opened for editing, cancelled, and the screen cleared.</summary>
+''' <summary>A saved discharge bill opened for editing, cancelled, and the screen cleared.</summary>
 Public Class EditBillTests
 
     ''' <summary>A patient admitted and billed (serial DM..., admission IP..., patient PT...) with one category line; returns the suffix.</summary>

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>J11-J13: procedure (lab) bills of an admission, their lines, correction and refunds.</summary>
+''' <summary>Procedure (lab) bills of an admission, their lines, correction and refunds.</summary>
 Public Class LabBillTests
 
     ''' <summary>

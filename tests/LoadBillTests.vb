@@ -1,4 +1,4 @@
-''' <summary>J2: loading an admitted patient's bill; J4: changing its bill type.</summary>
+''' <summary>Loading an admitted patient's bill and changing its bill type.</summary>
 Public Class LoadBillTests
 
     ''' <summary>

@@ -1,4 +1,4 @@
-''' <summary>J5-J8: the room rent of an admission that stayed in two rooms of different categories.</summary>
+''' <summary>The room rent of an admission that stayed in two rooms of different categories.</summary>
 Public Class RoomRentTests
 
     ''' <summary>

@@ -38,12 +38,6 @@ Namespace Cylaza.Mediware.CAS.Core
                 "ORDER BY rm_slno, pc_code", ipNo, hoCode, slnos, occupBy)
         End Function
 
-        ''' <summary>The daily rent of a room stay as rdn_amount1, NULL when it has no categories.</summary>
-        Public Function GetCategoryForRoomRentAmount(ipNo As String, hoCode As String, rmSlno As String, occupBy As String) As DataTable
-            Return DbAccess.Table("SELECT sum(rdn_amount) AS rdn_amount1 FROM rdn_room_rent_detail WHERE ip_no = @p0 AND rmc_mhcode = @p1 AND rm_slno = @p2 AND rmc_occupby = @p3",
-                ipNo, hoCode, rmSlno, occupBy)
-        End Function
-
         ''' <summary>The occupy and release times (release NULL while occupied) and release type of a room stay; the page passes no useful dates.</summary>
         Public Function GetPatientRommRentDetail(rmSlno As String, occupBy As String, ipNo As String, hoCode As String, fromDate As Date, toDate As Date) As DataTable
             Return DbAccess.Table("SELECT to_char(rmd_occupdate, '" & IpDischargeBillBLL.RoomDateFormat & "') AS rmd_occupdate, " &
