@@ -823,9 +823,9 @@ Partial Class IP_InpatientBillEdit
 
                         ' True once any service, visit, lab, pharmacy or surgery row has been
                         ' added. Room rows are checked against this flag.
-                        Dim ISAvancecondition As Boolean = False
+                        Dim hasOtherCharges As Boolean = False
                         If firstdt.Rows.Count > 0 Then
-                            ISAvancecondition = True
+                            hasOtherCharges = True
                         End If
                         If rptPtRoomSearch.Items.Count > 0 Then
                             For d = 0 To rptPtRoomSearch.Items.Count - 1
@@ -913,7 +913,7 @@ Partial Class IP_InpatientBillEdit
 
                                     ' Zero-rent room rows are kept only when no other charge row
                                     ' exists. A bill with nothing else then still lists its rooms.
-                                    If Val(rmrow("Grossamnt")) > 0 Or ISAvancecondition = False Then
+                                    If Val(rmrow("Grossamnt")) > 0 Or hasOtherCharges = False Then
                                         firstdt.Rows.Add(rmrow)
                                         slnoo = slnoo + 1
                                     End If

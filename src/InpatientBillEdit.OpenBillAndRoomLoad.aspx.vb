@@ -243,13 +243,13 @@ Partial Public Class IP_InpatientBillEdit
                 dtgross.Columns.Add("creditamtTax")
                 Dim drgross As DataRow
                 Dim sl As Integer = 1
-                Dim txtNonins As Double = 0
-                Dim txtcopay As Double = 0
+                Dim nonInsured As Double = 0
+                Dim copay As Double = 0
                 Dim taxch As Double = 0
                 Dim taxcr As Double = 0
                 Dim crAdvance As Double = 0
-                Dim txtptadv As Double = 0
-                Dim txtCreditamount As Double = 0
+                Dim ptAdvance As Double = 0
+                Dim creditAmount As Double = 0
                 For i As Integer = 0 To ptdetailsDT.Rows.Count - 1
                     drgross = dtgross.NewRow()
                     drgross("Slno") = sl
@@ -278,37 +278,37 @@ Partial Public Class IP_InpatientBillEdit
                     ' Only the non-insured amount is summed across rows. Copay, taxes, credit and
                     ' advances are assigned, so the last category row's values are the ones that
                     ' reach the screen.
-                    txtNonins += Convert.ToDecimal(ptdetailsDT.Rows(i)("Dsn_Notinsured").ToString)
-                    txtcopay = Convert.ToDecimal(ptdetailsDT.Rows(i)("Rpn_Totcopayment").ToString)
+                    nonInsured += Convert.ToDecimal(ptdetailsDT.Rows(i)("Dsn_Notinsured").ToString)
+                    copay = Convert.ToDecimal(ptdetailsDT.Rows(i)("Rpn_Totcopayment").ToString)
                     taxch = Decimal.Add(Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Cessch").ToString), Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Salestaxch").ToString))
                     taxcr = Decimal.Add(Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Cesscr").ToString), Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Salestaxcr").ToString))
 
-                    txtCreditamount = Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Credit").ToString)
+                    creditAmount = Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Credit").ToString)
                     crAdvance = Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Advancecr").ToString)
-                    txtptadv = Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Advancech").ToString)
+                    ptAdvance = Convert.ToDecimal(ptdetailsDT.Rows(i)("Dmn_Advancech").ToString)
 
                     dtgross.Rows.Add(drgross)
                     sl += 1
                 Next
                 rptcrdetails.DataSource = dtgross
                 rptcrdetails.DataBind()
-                txtnoninsured.Value = txtNonins
-                hidNoninsured.Value = txtNonins
-                txtcopaymnt.Value = txtcopay
+                txtnoninsured.Value = nonInsured
+                hidNoninsured.Value = nonInsured
+                txtcopaymnt.Value = copay
                 txtvatcess.Value = taxch
-                txtptpayadv.Value = txtptadv
-                hidadv.Value = txtptadv
+                txtptpayadv.Value = ptAdvance
+                hidadv.Value = ptAdvance
                 txtvatcess2.Value = taxcr
                 txtcradv.Value = crAdvance
                 ' With a credit advance, the insured amount adds the advance back and removes
                 ' credit tax. For example, credit 500, advance 100 and tax 20 give 580. Without an
                 ' advance, the insured amount equals the credit.
                 If crAdvance > 0 Then
-                    txtcramnt.Value = txtCreditamount
-                    txtinsured.Value = txtCreditamount + crAdvance - taxcr
+                    txtcramnt.Value = creditAmount
+                    txtinsured.Value = creditAmount + crAdvance - taxcr
                 Else
-                    txtinsured.Value = txtCreditamount
-                    txtcramnt.Value = txtCreditamount
+                    txtinsured.Value = creditAmount
+                    txtcramnt.Value = creditAmount
                 End If
                 Dim totalgros As Decimal = 0.0
                 Dim totalnet As Decimal = 0.0

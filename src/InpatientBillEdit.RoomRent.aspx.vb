@@ -19,9 +19,6 @@ Partial Class IP_InpatientBillEdit
             rptPtRoomSearch.Visible = True
             Dim type As String = ""
             Dim rent As Decimal = 0.0
-            Dim amount As Decimal = 0.0
-            Dim roomtypetot As Decimal = 0.0
-            Dim dtRomdisc As New DataTable
             Dim totalnet As Decimal = 0.0
             Dim TotalTax As Decimal = 0.0
             Dim totaldiscount As Decimal = 0.0
@@ -70,9 +67,6 @@ Partial Class IP_InpatientBillEdit
                 dtd.Columns.Add("Drn_Slno")
                 dtd.Columns.Add("Discount")
 
-                amount = 0.0
-                Dim totdiscamt As Decimal = 0
-                Dim roomRentAmt As Decimal = 0
                 Dim totRoomDays As String
 
 
@@ -96,8 +90,6 @@ Partial Class IP_InpatientBillEdit
                 Dim todate As DateTime
 
                 For i As Integer = 0 To dt.Rows.Count - 1
-                    totdiscamt = 0
-                    roomRentAmt = 0
                     discount = 0.0
                     istax = 0.0
                     newRow = dtd.NewRow
@@ -111,12 +103,6 @@ Partial Class IP_InpatientBillEdit
                     newRow("RT_CODE") = dt.Rows(i).Item("RMC_RTCODE").ToString
                     newRow("OccupBy") = dt.Rows(i).Item("RMC_OCCUPBY").ToString
 
-                    dtRomdisc = objdisbil.GetRMDiscount(dt.Rows(i).Item("RM_SLNO").ToString, ipno)
-                    If dtRomdisc.Rows.Count > 0 Then
-                        For j As Integer = 0 To dtRomdisc.Rows.Count - 1
-                            totdiscamt += (amount * System.Convert.ToDecimal(dtRomdisc.Rows(j).Item("rdn_discountper").ToString()) / 100)
-                        Next
-                    End If
                     RoomRentBaseHr = objApp.GetRommRentBaseHour
                     If RoomRentBaseHr = "" Then
                         RoomRentBaseHr = "0"
@@ -171,7 +157,6 @@ Partial Class IP_InpatientBillEdit
                         Next
                         RoomCalc = categoryRent
                     End If
-                    roomRentAmt = CDec(amount.ToString.Trim)
                     If RoomCalc = "" Then
                         newRow("Rent") = "0.00"
                         RoomCalc = "0.00"
@@ -263,7 +248,6 @@ Partial Class IP_InpatientBillEdit
 
 
                     rent = rent + RoomCalc
-                    roomtypetot = roomtypetot + totdiscamt
 
                     totalnet = totalnet + System.Convert.ToDouble(newRow("TotalNet"))
                     TotalTax = TotalTax + System.Convert.ToDouble(newRow("TotalTax"))

@@ -148,45 +148,38 @@ Partial Class IP_InpatientBillEdit
     Private Sub GetTotalRoomRent()
         Try
             Dim ItemRoomRent As Decimal
-            Dim lblTotalNet As String
-            Dim totRoomRent As String
+            Dim days As String
             Dim roomRate As String
             Dim dt As DataTable
-            Dim rmrate As String
-            Dim rcCode As String
-            Dim Occupby As String
-            Dim decNetAmount As Decimal
-            Dim decDiscAmount As Decimal
+            Dim rtCode As String
+            Dim nonInsuredTotal As Decimal
+            Dim creditAmount As Decimal
 
             Dim grossAmount As Double
-            Dim lblPer As String
             Dim i As Integer
             Dim copayPer As String
-            Dim coPerc As String
+            Dim nonInsured As String
             Dim rpcScheme As String
             Dim pcCode As String
-            Dim rtCode As String
+            Dim catCode As String
             Dim tmpTotalNetAmount As String
             Dim tmpTotalDiscount As String
             Dim tmpDecNet As Double
             Dim discountAmount As Double
             Dim discountPer As String
             ItemRoomRent = 0
-            lblTotalNet = ""
-            totRoomRent = ""
+            days = ""
             dt = New DataTable
             roomRate = ""
-            rmrate = ""
-            rcCode = ""
-            Occupby = ""
-            decNetAmount = 0
-            decDiscAmount = 0
+            rtCode = ""
+            nonInsuredTotal = 0
+            creditAmount = 0
 
 
             With rptPtRoomSearch
                 For i = 0 To rptPtRoomSearch.Items.Count - 1
-                    rmrate = CType(rptPtRoomSearch.Items(i).FindControl("hfRtCode"), HtmlInputHidden).Value
-                    dt = objdisbil.GET_ROOMRENTDATA(hidipno.Value, rmrate, "", "")
+                    rtCode = CType(rptPtRoomSearch.Items(i).FindControl("hfRtCode"), HtmlInputHidden).Value
+                    dt = objdisbil.GET_ROOMRENTDATA(hidipno.Value, rtCode, "", "")
                     If dt.Rows.Count > 0 Then
                         For j As Integer = 0 To dt.Rows.Count - 1
                             pcCode = dt.Rows(j)("PC_CODE").ToString
@@ -196,25 +189,22 @@ Partial Class IP_InpatientBillEdit
                             copayPer = dt.Rows(j)("IP_COPAYMENTOER").ToString
 
                             For k As Integer = 0 To rptcrdetails.Items.Count - 1
-                                coPerc = "0"
+                                nonInsured = "0"
                                 tmpTotalNetAmount = "0"
-                                lblPer = "0"
-                                decNetAmount = 0
-                                decDiscAmount = 0
-                                rtCode = CType(rptcrdetails.Items(k).FindControl("tblCATGcode"), HtmlInputHidden).Value
-                                If pcCode = rtCode Then
+                                nonInsuredTotal = 0
+                                creditAmount = 0
+                                catCode = CType(rptcrdetails.Items(k).FindControl("tblCATGcode"), HtmlInputHidden).Value
+                                If pcCode = catCode Then
                                     If CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text = "" Then
                                         CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text = ".00"
-                                        lblTotalNet = ".00"
+                                        days = ".00"
                                     Else
-                                        lblTotalNet = CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text
+                                        days = CType(rptPtRoomSearch.Items(i).FindControl("lblDays"), TextBox).Text
                                     End If
                                     If CType(rptPtRoomSearch.Items(i).FindControl("lblRent"), TextBox).Text = "" Then
                                         CType(rptPtRoomSearch.Items(i).FindControl("lblRent"), TextBox).Text = ".00"
-                                    Else
-                                        totRoomRent = CType(rptPtRoomSearch.Items(i).FindControl("lblRent"), TextBox).Text
                                     End If
-                                    grossAmount = (Convert.ToDouble(lblTotalNet) * Convert.ToDouble(roomRate))
+                                    grossAmount = (Convert.ToDouble(days) * Convert.ToDouble(roomRate))
                                     ItemRoomRent = ItemRoomRent + grossAmount
 
                                     discountAmount = (grossAmount * Convert.ToDouble(discountPer)) / 100
@@ -222,17 +212,17 @@ Partial Class IP_InpatientBillEdit
                                     CType(rptcrdetails.Items(k).FindControl("tblGRAMNT"), HtmlInputText).Value = FormatNumber(grossAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     CType(rptcrdetails.Items(k).FindControl("tblDISc"), HtmlInputText).Value = FormatNumber(discountAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     CType(rptcrdetails.Items(k).FindControl("tblNETAMT"), HtmlInputText).Value = FormatNumber(tmpDecNet, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                                    Dim tmpPatCoPerc As Decimal = 0
+                                    Dim copayAmount As Decimal = 0
                                     If rpcScheme = "N" Then
                                         tmpTotalNetAmount = tmpDecNet
-                                        coPerc = tmpDecNet
-                                        decNetAmount += coPerc
+                                        nonInsured = tmpDecNet
+                                        nonInsuredTotal += nonInsured
                                     Else
-                                        tmpPatCoPerc = (grossAmount * Convert.ToDouble(copayPer)) / 100
-                                        tmpTotalNetAmount = tmpPatCoPerc
+                                        copayAmount = (grossAmount * Convert.ToDouble(copayPer)) / 100
+                                        tmpTotalNetAmount = copayAmount
                                     End If
 
-                                    decDiscAmount = tmpDecNet - Convert.ToDecimal(tmpTotalNetAmount)
+                                    creditAmount = tmpDecNet - Convert.ToDecimal(tmpTotalNetAmount)
 
                                     tmpTotalDiscount = CType(rptPtRoomSearch.Controls(rptPtRoomSearch.Controls.Count - 1).Controls(0).FindControl("hfDiscount"), HtmlInputHidden).Value
 
@@ -240,9 +230,9 @@ Partial Class IP_InpatientBillEdit
                                         tmpTotalDiscount = "0"
                                     End If
                                     CType(rptcrdetails.Items(k).FindControl("tblPTPAY"), HtmlInputText).Value = FormatNumber(tmpTotalNetAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                                    CType(rptcrdetails.Items(k).FindControl("tblCREAMNT"), HtmlInputText).Value = FormatNumber(decDiscAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                                    CType(rptcrdetails.Items(k).FindControl("hfNonInsured"), HtmlInputHidden).Value = FormatNumber(coPerc, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
-                                    CType(rptcrdetails.Items(k).FindControl("hfCopay"), HtmlInputHidden).Value = FormatNumber(tmpPatCoPerc, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                                    CType(rptcrdetails.Items(k).FindControl("tblCREAMNT"), HtmlInputText).Value = FormatNumber(creditAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                                    CType(rptcrdetails.Items(k).FindControl("hfNonInsured"), HtmlInputHidden).Value = FormatNumber(nonInsured, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
+                                    CType(rptcrdetails.Items(k).FindControl("hfCopay"), HtmlInputHidden).Value = FormatNumber(copayAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                     CType(rptcrdetails.Items(k).FindControl("tblDISc"), HtmlInputText).Value = FormatNumber(discountAmount, decimalcount, TriState.UseDefault, TriState.UseDefault, TriState.False)
                                 End If
                             Next

@@ -20,11 +20,6 @@ Namespace Cylaza.Mediware.CAS.Core
                 "WHERE r.ip_no = @p0 AND r.rmc_mhcode = @p1 AND r.rmd_occupdate < @p2::date + 1 ORDER BY r.rmd_occupdate", ipNo, hoCode, calDate)
         End Function
 
-        ''' <summary>The discount percent of each charge category of a room stay.</summary>
-        Public Function GetRMDiscount(rmSlno As String, ipNo As String) As DataTable
-            Return DbAccess.Table("SELECT rdn_discountper FROM rdn_room_rent_detail WHERE rm_slno = @p0 AND ip_no = @p1", rmSlno, ipNo)
-        End Function
-
         ''' <summary>The daily rent of a room stay, the sum of its categories' rates; "" when it has none.</summary>
         Public Function GetPatientRommRentAmount(rmSlno As String, occupBy As String, ipNo As String, hoCode As String) As String
             Return Convert.ToString(DbAccess.Scalar("SELECT sum(rdn_amount) FROM rdn_room_rent_detail " &
