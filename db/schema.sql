@@ -335,9 +335,9 @@ CREATE TABLE rdn_room_rent_detail (
     rpc_scheme char(1) NOT NULL DEFAULT 'Y',          -- N: not covered
     rmc_taxneeded char(1), rmc_taxcode varchar(10), rmn_taxper numeric(7,2), rmn_taxsplitper numeric(7,2),
     rmc_taxonnet char(1),
-    tottax numeric(12,2), tottaxch numeric(12,2), tottaxcr numeric(12,2),
-    taxsplit1 numeric(12,2), taxsplit2 numeric(12,2), taxsplit1ch numeric(12,2), taxsplit2ch numeric(12,2),
-    taxsplit1cr numeric(12,2), taxsplit2cr numeric(12,2),
+    tottax numeric(12,2) NOT NULL DEFAULT 0, tottaxch numeric(12,2) NOT NULL DEFAULT 0, tottaxcr numeric(12,2) NOT NULL DEFAULT 0,
+    taxsplit1 numeric(12,2) NOT NULL DEFAULT 0, taxsplit2 numeric(12,2) NOT NULL DEFAULT 0, taxsplit1ch numeric(12,2) NOT NULL DEFAULT 0, taxsplit2ch numeric(12,2) NOT NULL DEFAULT 0,
+    taxsplit1cr numeric(12,2) NOT NULL DEFAULT 0, taxsplit2cr numeric(12,2) NOT NULL DEFAULT 0,
     PRIMARY KEY (rm_slno, pc_code, rmc_occupby)
 );
 

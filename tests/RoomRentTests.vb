@@ -115,15 +115,20 @@ Public Class RoomRentTests
         Db.Execute("INSERT INTO txn_tax VALUES ('G5', 5), ('G18', 18) ON CONFLICT DO NOTHING;
             INSERT INTO rsc_room_tax_slab VALUES (0, 999.99, 'G5', 50), (1000, 99999, 'G18', 50); UPDATE ipc_param SET ipc_taxwithslab = 'Y'")
         Try
-            page.PostBack("btnTaxSetting", "Button")
-            Assert.Equal("972.00 75.00 540.00", Stored("63", "tottax"))
-            Assert.Equal("G18 G5 G18", Stored("63", "rmc_taxcode"))
+            ' With slab tax on, an admission whose rooms were never taxed loads, and ticking the box stores each room's slab tax.
+            Admit("66")
+            Db.Execute("UPDATE rdn_room_rent_detail SET rmn_taxper = NULL, rmn_taxsplitper = NULL WHERE ip_no = 'IP66'")
+            page = Load(New Browser().SignIn(), "66")
+            Assert.Equal({"9000", "600", "8400"}, RentLine(page))
+            page.PostBack("btnTaxSetting", "Button", "chkIncludeTax", "on")
+            Assert.Equal("972.00 75.00 540.00", Stored("66", "tottax"))
+            Assert.Equal("G18 G5 G18", Stored("66", "rmc_taxcode"))
             ' Unticked, the box stays so and the rooms are stored without tax.
             Dim fields = page.FormFields()
             fields.Remove("chkIncludeTax")
             fields("btnTaxSetting") = "Button"
             page.Post(Browser.PagePath, fields)
-            Assert.Equal("0.00 0.00 0.00", Stored("63", "tottax"))
+            Assert.Equal("0.00 0.00 0.00", Stored("66", "tottax"))
         Finally
             Db.Execute("DELETE FROM rsc_room_tax_slab WHERE rsc_txcode IN ('G5', 'G18'); UPDATE ipc_param SET ipc_taxwithslab = 'N'")
         End Try
